@@ -49,6 +49,11 @@ Partial Public Class Main
     Dim files6() As String
 
     Dim reg1 As String
+
+    Dim value1 As Integer
+    Dim m_DD As String
+    Dim m_Dir As String
+    Dim m_MotoDir As String
 #End Region
 
 #Region "Form デザイナーサポートのための変数"

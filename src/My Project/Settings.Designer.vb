@@ -1,0 +1,65 @@
+Namespace My
+
+    ' The user-scoped settings that Main.2.designer.vb binds: the size tab and the window place.
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Private Shared addedHandler As Boolean
+
+        Private Shared addedHandlerLockObject As New Object
+
+        Private Shared Sub AutoSaveSettings(sender As Global.System.Object, e As Global.System.EventArgs)
+            If My.Application.SaveMySettingsOnExit Then
+                My.Settings.Save()
+            End If
+        End Sub
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                If Not addedHandler Then
+                    SyncLock addedHandlerLockObject
+                        If Not addedHandler Then
+                            AddHandler My.Application.Shutdown, AddressOf AutoSaveSettings
+                            addedHandler = True
+                        End If
+                    End SyncLock
+                End If
+                Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")> _
+        Public Property tab() As Integer
+            Get
+                Return CType(Me("tab"), Integer)
+            End Get
+            Set(value As Integer)
+                Me("tab") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("0, 0")> _
+        Public Property MYLOC() As Global.System.Drawing.Point
+            Get
+                Return CType(Me("MYLOC"), Global.System.Drawing.Point)
+            End Get
+            Set(value As Global.System.Drawing.Point)
+                Me("MYLOC") = value
+            End Set
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.RCKPro.My.MySettings
+            Get
+                Return Global.RCKPro.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
