@@ -24,9 +24,8 @@ Partial Public Class Main
                 m_MotoDir = Path.GetDirectoryName(strFile) '元画像格納フォルダのディレクトリ名作成
                 reg1 = m_MotoDir
                 ' Saved once per file, so the last file's folder is kept; one dialog returns files
-                ' from a single folder. Registry value names ignore case, so "Key" matches the
-                ' "key" read earlier.
-                SaveSetting("RCKP", "Step1", "Key", reg1)
+                ' from a single folder.
+                SaveSetting("RCKP", "Step1", "key", reg1)
             Next
             ' Added in the same order as ListBox1, so both lists share indexes for the same file.
             For Each strFile In ofd.FileNames

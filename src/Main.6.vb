@@ -57,7 +57,7 @@ Partial Public Class Main
         r35 = GetSetting("RCKP", "Step2", "fuka2txt", "")
         r36 = GetSetting("RCKP", "Step2", "ExFilenameFuka", "0")
         r37 = GetSetting("RCKP", "Step2", "Exfilename", "0")
-        r38 = GetSetting("RCKP", "Step2", "subfolder", "0")
+        r38 = GetSetting("RCKP", "Step2", "Subfolder", "0")
 
         r46 = GetSetting("RCKP", "Step2", "Listdel", "2")
         r52 = GetSetting("RCKP", "step2", "GPS", "0")
@@ -69,14 +69,14 @@ Partial Public Class Main
         'Step3
         r5 = GetSetting("RCKP", "Step3", "opt", "7")
         r8 = GetSetting("RCKP", "Step3", "Free", "300")
-        r12 = GetSetting("RCKP", "Step3", "free2", "0")
+        r12 = GetSetting("RCKP", "Step3", "Free2", "0")
         ' The JPEG quality is read from section Step5 even though it sits among the Step3 values.
         ' The section named here is the one that is read, so changing it without moving the stored
         ' value falls back to 80.
         r13 = GetSetting("RCKP", "Step5", "Conp", "80")
-        r14 = GetSetting("RCKP", "Step3", "free3", "0")
+        r14 = GetSetting("RCKP", "Step3", "Free3", "0")
         r15 = GetSetting("RCKP", "Step3", "Per", "0")
-        r16 = GetSetting("RCKP", "step3", "free4", "0")
+        r16 = GetSetting("RCKP", "step3", "Free4", "0")
 
         r21 = GetSetting("RCKP", "step3", "RBF_W", "0")
         r22 = GetSetting("RCKP", "step3", "RBF_H", "0")
@@ -84,19 +84,19 @@ Partial Public Class Main
         r53 = GetSetting("RCKP", "Step3", "opt2", "7")
 
         r39 = GetSetting("RCKP", "Step3", "FreeB", "0")
-        r40 = GetSetting("RCKP", "Step3", "free2B", "0")
-        r41 = GetSetting("RCKP", "Step3", "free3B", "0")
+        r40 = GetSetting("RCKP", "Step3", "Free2B", "0")
+        r41 = GetSetting("RCKP", "Step3", "Free3B", "0")
         r42 = GetSetting("RCKP", "Step3", "PerB", "0")
-        r43 = GetSetting("RCKP", "step3", "free4B", "0")
+        r43 = GetSetting("RCKP", "step3", "Free4B", "0")
 
         r44 = GetSetting("RCKP", "step3", "RBF_WB", "0")
         r45 = GetSetting("RCKP", "step3", "RBF_HB", "0")
 
         r47 = GetSetting("RCKP", "Step3", "FreeC", "0")
-        r48 = GetSetting("RCKP", "Step3", "free2C", "0")
-        r49 = GetSetting("RCKP", "Step3", "free3C", "0")
+        r48 = GetSetting("RCKP", "Step3", "Free2C", "0")
+        r49 = GetSetting("RCKP", "Step3", "Free3C", "0")
         r50 = GetSetting("RCKP", "Step3", "PerC", "0")
-        r51 = GetSetting("RCKP", "step3", "free4C", "0")
+        r51 = GetSetting("RCKP", "step3", "Free4C", "0")
 
         'Step4
         r6 = GetSetting("RCKP", "Step4", "opt", "1")
@@ -105,7 +105,7 @@ Partial Public Class Main
 
         'Step5
         r7 = GetSetting("RCKP", "Step2", "opt4", "1")
-        r9 = GetSetting("RCKP", "Step5", "kakucho", "1")
+        r9 = GetSetting("RCKP", "Step5", "Kakucho", "1")
         r23 = GetSetting("RCKP", "step5", "Exif", "1")
         r27 = GetSetting("RCKP", "step5", "Size", "2")
         r28 = GetSetting("RCKP", "step5", "Size_n", "50")

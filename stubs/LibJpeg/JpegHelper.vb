@@ -46,6 +46,8 @@ Namespace BitMiracle.LibJpeg
             cinfo.jpeg_set_defaults()
             cinfo.jpeg_set_quality(param.Quality, True)
             cinfo.Smoothing_factor = param.SmoothingFactor
+            ' Plain downsampling with 8x8 blocks: the package has no scaled DCT for 4:2:2 and 4:1:1.
+            cinfo.do_fancy_downsampling = False
             For c As Integer = 0 To 2
                 cinfo.Component_info(c).H_samp_factor = f(2 * c)
                 cinfo.Component_info(c).V_samp_factor = f(2 * c + 1)
