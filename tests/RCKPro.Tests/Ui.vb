@@ -12,6 +12,7 @@ Imports System.Threading
 Friend Module Ui
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly worker As Thread = StartWorker()
+    Private ReadOnly openLog As String = StubsOnPath()
 
     Private Function StartWorker() As Thread
         Dim t As New Thread(Sub()
@@ -42,12 +43,13 @@ Friend Module Ui
         If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
-    ''' <summary>Clears the saved registry settings, so that Form1_Load restores its defaults.</summary>
+    ''' <summary>Clears the saved settings, so that Form1_Load restores its defaults.</summary>
     Sub ClearSettings()
         Try
             DeleteSetting("RCKP")
         Catch ex As ArgumentException
         End Try
+        RCKPro.My.MySettings.Default.tab = 0
     End Sub
 
     ''' <summary>A Main as My.Forms makes it, shown, so Form1_Load has run.</summary>
@@ -104,11 +106,42 @@ Friend Module Ui
         GetType(Control).GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
     End Sub
 
+    ''' <summary>
+    ''' Whether the program had xdg-open open target: stubs/xdg-open, put first on PATH, records it.
+    ''' </summary>
+    Function Opened(target As String) As Boolean
+        For i As Integer = 1 To 100
+            If File.Exists(openLog) AndAlso File.ReadAllLines(openLog).Contains(target) Then Return True
+            Thread.Sleep(50)
+        Next
+        Return False
+    End Function
+
+    Private Function StubsOnPath() As String
+        Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs"))
+        Environment.SetEnvironmentVariable("PATH", stubs & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Dim log As String = Path.Combine(Path.GetTempPath(), "rckp-test-xdg-open.log")
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", log)
+        Return log
+    End Function
+
     ''' <summary>Drops files on ListBox1 through the program's own DragDrop handler.</summary>
     Sub Drop(m As RCKPro.Main, ParamArray files As String())
         Dim data As New DataObject(DataFormats.FileDrop, files)
         Raise(m.ListBox1, "OnDragDrop", New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
+
+    ''' <summary>Puts an Exif DateTimeOriginal (0x9003) into a JPEG, as a camera's APP1 segment.</summary>
+    Function WithExifDate(file As String, taken As String) As String
+        Dim tiff As Byte() = {&H49, &H49, &H2A, 0, 8, 0, 0, 0,
+                              1, 0, &H69, &H87, 4, 0, 1, 0, 0, 0, 26, 0, 0, 0, 0, 0, 0, 0,
+                              1, 0, 3, &H90, 2, 0, 20, 0, 0, 0, 44, 0, 0, 0, 0, 0, 0, 0}
+        Dim payload As Byte() = Text.Encoding.ASCII.GetBytes("Exif" & vbNullChar & vbNullChar).Concat(tiff).Concat(Text.Encoding.ASCII.GetBytes(taken & vbNullChar)).ToArray()
+        Dim app1 As Byte() = {&HFF, &HE1, CByte((payload.Length + 2) \ 256), CByte((payload.Length + 2) Mod 256)}
+        Dim jpg As Byte() = System.IO.File.ReadAllBytes(file)
+        System.IO.File.WriteAllBytes(file, jpg.Take(2).Concat(app1).Concat(payload).Concat(jpg.Skip(2)).ToArray())
+        Return file
+    End Function
 
     ''' <summary>A new empty folder for one test.</summary>
     Function NewFolder() As String

@@ -1,0 +1,157 @@
+Public Class ConvertTests
+
+    ''' <summary>A Main whose saved settings put the output into dest (保存場所を選ぶ), Exif copying off.</summary>
+    Private Shared Function MainSavingTo(dest As String, ParamArray more As String()) As RCKPro.Main
+        ClearSettings()
+        SaveSetting("RCKP", "Step2", "opt1", "3")
+        SaveSetting("RCKP", "Step2", "opt3", dest)
+        SaveSetting("RCKP", "step5", "Exif", "2")
+        For i As Integer = 0 To more.Length - 1 Step 3
+            SaveSetting("RCKP", more(i), more(i + 1), more(i + 2))
+        Next
+        Return NewMain(clear:=False)
+    End Function
+
+    Private Shared Function Saved(dest As String) As String()
+        Return Directory.GetFiles(dest).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray()
+    End Function
+
+    Private Shared Function Convert(m As RCKPro.Main) As List(Of String)
+        Return Modals(Sub() m.BtnHenkan.PerformClick())
+    End Function
+
+    <Fact>
+    Public Sub ConvertSavesEveryListedFileResizedAndNamed()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 m.TabC.SelectedIndex = 1
+                 m.RBFree3.Checked = True
+                 m.TxtFree3.Text = "200"
+                 Drop(m, MakeImage(Path.Combine(src, "a.jpg"), 400, 300), MakeImage(Path.Combine(src, "b.png"), 300, 400))
+                 Assert.Empty(Convert(m))
+                 Assert.Equal({"a_R.jpg", "b_R.jpg"}, Saved(dest))
+                 Using a As New Bitmap(Path.Combine(dest, "a_R.jpg")), b As New Bitmap(Path.Combine(dest, "b_R.jpg"))
+                     Assert.Equal(New Size(200, 150), a.Size)
+                     Assert.Equal(New Size(150, 200), b.Size)
+                 End Using
+                 Assert.True(m.BtnHenkan.Enabled)
+                 Assert.False(m.Btnstop.Visible)
+                 Assert.Equal(0, m.PB.Value)
+                 m.TabC.SelectedIndex = 0
+                 m.Close()
+             End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("", "B_R.JPG a_R.jpg")>
+    <InlineData("rename", "pic001.jpg pic002.JPG")>
+    <InlineData("exif with name", "20240506_070809_a_R.jpg B_R.JPG")>
+    <InlineData("exif alone", "20240506_070809_R.jpg B_R.JPG")>
+    <InlineData("prefix", "pre_B_R.JPG pre_a_R.jpg")>
+    <InlineData("upper", "B_R.JPG a_R.JPG")>
+    <InlineData("lower", "B_R.jpg a_R.jpg")>
+    Public Sub NamesFollowTheNameOptions(options As String, names As String)
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 Select Case options
+                     Case "rename" : m.CBRename.Checked = True : m.TxtRename.Text = "pic" : m.CBFuka.Checked = False
+                     Case "exif with name" : m.CBFNEX.Checked = True : m.CBMF1.Checked = True
+                     Case "exif alone" : m.CBFNEX.Checked = True : m.CBMF2.Checked = True
+                     Case "prefix" : m.CBFuka2.Checked = True : m.TxtFuka2.Text = "pre_"
+                     Case "upper" : m.RBext1.Checked = True
+                     Case "lower" : m.RBext2.Checked = True
+                 End Select
+                 Drop(m, WithExifDate(MakeImage(Path.Combine(src, "a.jpg"), 40, 30), "2024:05:06 07:08:09"), MakeImage(Path.Combine(src, "B.JPG"), 40, 30))
+                 Convert(m)
+                 m.Close()
+                 Assert.Equal(names, String.Join(" ", Saved(dest)))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TargetSizeLowersTheQualityUntilTheFileFitsAndIsLogged()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 m.CB_SIZE.Checked = True
+                 m.Txt_Size.Text = "6"
+                 m.CB_log.Checked = True
+                 Drop(m, MakeImage(Path.Combine(src, "a.jpg"), 400, 300))
+                 Convert(m)
+                 m.Close()
+                 Assert.InRange(New FileInfo(Path.Combine(dest, "a_R.jpg")).Length, 1, 6 * 1024 - 1)
+                 Dim log As String = File.ReadAllText(Path.Combine(dest, "RCKP_Log.txt"))
+                 Assert.StartsWith("a.jpg" & vbTab & "a_R.jpg" & vbTab & "640×480" & vbTab & "保存品質：", log)
+                 Assert.DoesNotContain("保存品質：100" & vbTab, log)
+                 Assert.True(Opened(Path.Combine(dest, "RCKP_Log.txt")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MissingFileStopsTheRun()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 Dim gone = MakeImage(Path.Combine(src, "a.jpg"), 40, 30)
+                 Drop(m, gone, MakeImage(Path.Combine(src, "b.jpg"), 40, 30))
+                 File.Delete(gone)
+                 Dim seen = Convert(m)
+                 Assert.Single(seen)
+                 Assert.Contains("' " & gone & "' は存在しません。", seen(0))
+                 Assert.Empty(Saved(dest))
+                 Assert.True(m.BtnHenkan.Enabled)
+                 m.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StopEndsTheRunPartWay()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 Drop(m, Enumerable.Range(1, 8).Select(Function(i) MakeImage(Path.Combine(src, i & ".jpg"), 400, 300)).ToArray())
+                 Dim t As New System.Windows.Forms.Timer With {.Interval = 1}
+                 AddHandler t.Tick, Sub()
+                                        t.Stop()
+                                        m.Btnstop.PerformClick()
+                                    End Sub
+                 AddHandler m.Btnstop.VisibleChanged, Sub() If m.Btnstop.Visible Then t.Start()
+                 Convert(m)
+                 Assert.InRange(Saved(dest).Length, 0, 7)
+                 Assert.False(m.Btnstop.Visible)
+                 Assert.True(m.BtnHenkan.Enabled)
+                 m.Close()
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HtmlPageLinksEachImageToItsCopiedOriginal()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest, "Step2", "html", "1", "Step2", "mojihtml", "album", "Step2", "openhtml", "1")
+                 Drop(m, MakeImage(Path.Combine(src, "a.jpg"), 40, 30))
+                 Convert(m)
+                 m.Close()
+                 Dim page As String = File.ReadAllText(Path.Combine(dest, "album.html"))
+                 Assert.Contains("<title>album</title>", page)
+                 Assert.Contains("<a href=""source/a.jpg""><img src=""a_R.jpg""", page)
+                 Assert.True(File.Exists(Path.Combine(dest, "source", "a.jpg")))
+                 Assert.True(Opened(Path.Combine(dest, "album.html")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TimeStampTakesTheExifDate()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 m.CBTimeS.Checked = True
+                 Drop(m, WithExifDate(MakeImage(Path.Combine(src, "a.jpg"), 40, 30), "2024:05:06 07:08:09"))
+                 Convert(m)
+                 m.Close()
+                 Assert.Equal(New Date(2024, 5, 6, 7, 8, 9), File.GetLastWriteTime(Path.Combine(dest, "a_R.jpg")))
+             End Sub)
+    End Sub
+End Class
