@@ -85,6 +85,12 @@ Friend Module Ui
         Return seen
     End Function
 
+    ''' <summary>Clicks the form's button with that text, or closes the form when it has none.</summary>
+    Sub Press(f As Form, text As String)
+        Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = text)
+        If b Is Nothing Then f.Close() Else b.PerformClick()
+    End Sub
+
     Function Describe(f As Form) As String
         Dim parts As New List(Of String) From {f.GetType().Name, f.Text}
         For Each field As FieldInfo In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(x) x.FieldType Is GetType(String))
