@@ -37,13 +37,14 @@ Public Class PreviewTests
                  Drop(m, MakeImage(Path.Combine(NewFolder(), "a.jpg"), 400, 300))
                  m.ListBox1.SelectedIndex = 0
                  m.ListBox2.SelectedIndex = 0
-                 Dim shown As Size
-                 Dim seen = Preview(m, entry, Sub(f) shown = f.PictureBox1.Image.Size)
+                 Dim shown As Image = Nothing
+                 Dim seen = Preview(m, entry, Sub(f) shown = f.PictureBox1.Image)
                  m.Close()
                  Assert.Single(seen)
                  Assert.Contains("［ 640× 480］で表示しています。", seen(0))
                  Assert.Contains("オリジナル画像サイズ： 400× 300", seen(0))
-                 Assert.Equal(New Size(640, 480), shown)
+                 Assert.Equal(New Size(640, 480), shown.Size)
+                 Assert.Equal(Imaging.PixelFormat.Format32bppArgb, shown.PixelFormat)
              End Sub)
     End Sub
 
