@@ -154,4 +154,45 @@ Public Class ConvertTests
                  Assert.Equal(New Date(2024, 5, 6, 7, 8, 9), File.GetLastWriteTime(Path.Combine(dest, "a_R.jpg")))
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EdgeImprovementKeepsTheImageUprightInPreviewAndConversion()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
+                 m.RBSS.Checked = True
+                 m.RBPng.Checked = True
+                 m.CBBEST.Checked = True
+                 Drop(m, MakeImage(Path.Combine(src, "a.png"), 80, 60))
+                 m.ListBox1.SelectedIndex = 0
+                 Dim shown As Color
+                 Modals(Sub() m.Kakunin.PerformClick(),
+                        Sub(f)
+                            shown = CType(CType(f, File_Kakunin).PictureBox1.Image, Bitmap).GetPixel(20, 15)
+                            f.Close()
+                        End Sub)
+                 Convert(m)
+                 m.Close()
+                 Assert.Equal(Color.Orange.ToArgb(), shown.ToArgb())
+                 Using saved As New Bitmap(Path.Combine(dest, "a_R.png"))
+                     Assert.Equal(New Size(80, 60), saved.Size)
+                     Assert.Equal(Color.Orange.ToArgb(), saved.GetPixel(20, 15).ToArgb())
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AfterTheRunTheCheckedStepsFollow()
+        OnUi(Sub()
+                 Dim src = NewFolder(), dest = NewFolder()
+                 Dim m = MainSavingTo(dest, "Step2", "OpenFolder", "1", "Step2", "Listdel", "1", "Step2", "dialog_end", "1", "Step2", "rckp_fin", "1")
+                 Drop(m, MakeImage(Path.Combine(src, "a.jpg"), 40, 30), MakeImage(Path.Combine(src, "b.jpg"), 40, 30))
+                 Dim seen = Convert(m)
+                 Assert.Contains("変換が終了しました。（2 ファイル）", seen.Single())
+                 Assert.Equal(0, m.ListBox1.Items.Count + m.ListBox2.Items.Count)
+                 Assert.Equal("0", m.Label4.Text)
+                 Assert.True(Opened(dest))
+                 Assert.True(m.IsDisposed OrElse Not m.Visible)
+             End Sub)
+    End Sub
 End Class
