@@ -1,17 +1,5 @@
 Public Class ConvertTests
 
-    ''' <summary>A Main whose saved settings put the output into dest (保存場所を選ぶ), Exif copying off.</summary>
-    Private Shared Function MainSavingTo(dest As String, ParamArray more As String()) As RCKPro.Main
-        ClearSettings()
-        SaveSetting("RCKP", "Step2", "opt1", "3")
-        SaveSetting("RCKP", "Step2", "opt3", dest)
-        SaveSetting("RCKP", "step5", "Exif", "2")
-        For i As Integer = 0 To more.Length - 1 Step 3
-            SaveSetting("RCKP", more(i), more(i + 1), more(i + 2))
-        Next
-        Return NewMain(clear:=False)
-    End Function
-
     Private Shared Function Saved(dest As String) As String()
         Return Directory.GetFiles(dest).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray()
     End Function

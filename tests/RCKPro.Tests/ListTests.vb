@@ -9,9 +9,7 @@ Public Class ListTests
         OnUi(Sub()
                  Dim src = NewFolder()
                  Dim a = MakeImage(Path.Combine(src, "a.jpg"), 40, 30), b = MakeImage(Path.Combine(src, "b.png"), 40, 30)
-                 ClearSettings()
-                 SaveSetting("RCKP", "Step1", "key", src)
-                 Dim m = NewMain(clear:=False)
+                 Dim m = MainWith("Step1", "key", src)
                  Modals(Sub() m.BtnSouce.PerformClick(),
                         Sub(f)
                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = """a.jpg"" ""b.png"""
@@ -36,9 +34,7 @@ Public Class ListTests
                  File.WriteAllText(Path.Combine(src, "c.txt"), "not an image")
                  Directory.CreateDirectory(Path.Combine(src, "sub"))
                  MakeImage(Path.Combine(src, "sub", "d.jpg"), 40, 30)
-                 ClearSettings()
-                 SaveSetting("RCKP", "Step1", "key2", src)
-                 Dim m = NewMain(clear:=False)
+                 Dim m = MainWith("Step1", "key2", src)
                  m.CBSubfolder.Checked = subfolders
                  Dim seen = Modals(Sub() m.Button3.PerformClick(), Sub(f) Press(f, "OK"))
                  m.Close()

@@ -4,9 +4,7 @@ Public Class OptionTests
     Public Sub SaveFolderModesSwitchBrowseAndHtmlAndBrowseKeepsTheFolder()
         OnUi(Sub()
                  Dim dest = NewFolder()
-                 ClearSettings()
-                 SaveSetting("RCKP", "Step2", "opt3", dest)
-                 Dim m = NewMain(clear:=False)
+                 Dim m = MainWith("Step2", "opt3", dest)
                  m.CB_html.Checked = True
                  m.RBCustom.PerformClick()
                  Assert.True(m.Button1.Enabled AndAlso m.Label1.Enabled AndAlso m.CB_OpenFolder.Enabled AndAlso m.CB_html.Enabled AndAlso m.Txt_html.Enabled)

@@ -2,11 +2,7 @@ Public Class SizeRuleTests
 
     ''' <summary>A Main saving into dest, on the second size tab with mode's radio checked and value typed.</summary>
     Private Shared Function SecondTab(dest As String, mode As String, value As String) As RCKPro.Main
-        ClearSettings()
-        SaveSetting("RCKP", "Step2", "opt1", "3")
-        SaveSetting("RCKP", "Step2", "opt3", dest)
-        SaveSetting("RCKP", "step5", "Exif", "2")
-        Dim m = NewMain(clear:=False)
+        Dim m = MainSavingTo(dest)
         m.TabC.SelectedIndex = 1
         CType(m.Controls.Find("RB" & mode, True).Single(), RadioButton).Checked = True
         Dim boxes As String() = If(mode = "F", {"Txt_W", "Txt_H"}, {"Txt" & mode})

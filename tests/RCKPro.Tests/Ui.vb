@@ -61,6 +61,20 @@ Friend Module Ui
         Return m
     End Function
 
+    ''' <summary>A shown Main whose registry holds only these settings (section, name, value, …).</summary>
+    Function MainWith(ParamArray settings As String()) As RCKPro.Main
+        ClearSettings()
+        For i As Integer = 0 To settings.Length - 1 Step 3
+            SaveSetting("RCKP", settings(i), settings(i + 1), settings(i + 2))
+        Next
+        Return NewMain(clear:=False)
+    End Function
+
+    ''' <summary>A Main that saves into dest (保存場所を選ぶ), Exif copying off, with more settings.</summary>
+    Function MainSavingTo(dest As String, ParamArray more As String()) As RCKPro.Main
+        Return MainWith({"Step2", "opt1", "3", "Step2", "opt3", dest, "step5", "Exif", "2"}.Concat(more).ToArray())
+    End Function
+
     ''' <summary>
     ''' Runs act and describes each modal window it opens: its type, title, message and the texts
     ''' of its controls. answer ends the window (default: Close).
