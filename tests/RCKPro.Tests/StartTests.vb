@@ -30,6 +30,8 @@ Public Class StartTests
                                         first.RBPng.Checked = True
                                         first.RBSVGA.Checked = True
                                         first.TxtFuka.Text = "_small"
+                                        first.TxtFree3C.Text = "720"
+                                        first.CBSubfolder.Checked = True
                                         first.TabC.SelectedIndex = 1
                                         first.Close()
                                     End Sub
@@ -40,6 +42,8 @@ Public Class StartTests
                  Assert.True(m.RBPng.Checked)
                  Assert.True(m.RBSVGA.Checked)
                  Assert.Equal("_small", m.TxtFuka.Text)
+                 Assert.Equal("720", m.TxtFree3C.Text)
+                 Assert.True(m.CBSubfolder.Checked)
                  Assert.Equal(1, m.TabC.SelectedIndex)
                  m.TabC.SelectedIndex = 0
                  m.Close()
