@@ -51,19 +51,21 @@ Public Class PreviewTests
     <Theory>
     <InlineData("4:4:4", "11 11 11")>
     <InlineData("4:2:2", "21 11 11")>
-    Public Sub PreviewWritesChosenChromaSubsampling(hdq As String, factors As String)
+    Public Sub PreviewAndConversionWriteTheChosenChromaSubsampling(hdq As String, factors As String)
         OnUi(Sub()
-                 Dim m = NewMain()
-                 m.CBExif.Checked = False
+                 Dim dest = NewFolder()
+                 Dim m = MainSavingTo(dest)
                  m.CBCS.Checked = True
                  m.CBhdq.Text = hdq
                  Drop(m, MakeImage(Path.Combine(NewFolder(), "a.jpg"), 400, 300))
                  m.ListBox1.SelectedIndex = 0
                  Dim written As String = ""
                  Dim seen = Preview(m, "Kakunin", Sub(f) written = SamplingFactors(Path.GetTempPath() & "\RCKP_Tmp.jpg"))
+                 Modals(Sub() m.BtnHenkan.PerformClick())
                  m.Close()
                  Assert.Contains("クロマサブサンプリング：" & hdq, seen(0))
                  Assert.Equal(factors, written)
+                 Assert.Equal(factors, SamplingFactors(Path.Combine(dest, "a_R.jpg")))
              End Sub)
     End Sub
 End Class
