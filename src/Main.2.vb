@@ -74,14 +74,16 @@ Partial Public Class Main
             Directory.CreateDirectory(Dirr)
 
             'ファイル名
-            Dim shot As String = ""
-            If Array.IndexOf(srcBmp.PropertyIdList, &H9003) >= 0 Then
+            ' The Exif DateTimeOriginal (0x9003) of the source, where it has one.
+            Dim hasDate As Boolean = Array.IndexOf(srcBmp.PropertyIdList, &H9003) >= 0
+            Dim taken As Date
+            If hasDate Then
                 Dim s As String = System.Text.Encoding.ASCII.GetString(srcBmp.GetPropertyItem(&H9003).Value).Trim(vbNullChar)
-                shot = Date.ParseExact(s, "yyyy:MM:dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture).ToString("yyyyMMdd_HHmmss")
+                taken = Date.ParseExact(s, "yyyy:MM:dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
             End If
             FNE = Path.GetFileNameWithoutExtension(imgFile)
             If Opt(CBRename) Then FNE = TxtRename.Text & (n + 1).ToString("000")
-            If Opt(CBFNEX) AndAlso shot <> "" Then FNE = If(CBMF1.Checked, shot & "_" & FNE, shot)
+            If Opt(CBFNEX) AndAlso hasDate Then FNE = taken.ToString("yyyyMMdd_HHmmss") & If(CBMF1.Checked, "_" & FNE, "")
             If Opt(CBFuka2) Then FNE = m_Fuka2 & FNE
             If Opt(CBFuka) Then FNE = FNE & m_Fuka
 
@@ -136,8 +138,7 @@ Partial Public Class Main
             srcBmp.Dispose()
             If errocr Then Exit For
 
-            If Opt(CBTimeS) AndAlso shot <> "" Then
-                Dim taken As Date = Date.ParseExact(shot, "yyyyMMdd_HHmmss", Globalization.CultureInfo.InvariantCulture)
+            If Opt(CBTimeS) AndAlso hasDate Then
                 File.SetCreationTime(savePath, taken)
                 File.SetLastWriteTime(savePath, taken)
             End If
