@@ -17,10 +17,10 @@ Partial Public Class Main
         If CBSubfolder.Checked = True Then
 
             ' With AllDirectories every subfolder below the folder is searched as well.
-            files = System.IO.Directory.GetFiles( _
+            files = Sagasu( _
                    m_DD, "*.jpg", System.IO.SearchOption.AllDirectories)
         Else
-            files = System.IO.Directory.GetFiles( _
+            files = Sagasu( _
                    m_DD, "*.jpg")
 
         End If
@@ -34,10 +34,10 @@ Partial Public Class Main
 
         If CBSubfolder.Checked = True Then
 
-            files1 = System.IO.Directory.GetFiles( _
+            files1 = Sagasu( _
                    m_DD, "*.gif", System.IO.SearchOption.AllDirectories)
         Else
-            files1 = System.IO.Directory.GetFiles( _
+            files1 = Sagasu( _
                    m_DD, "*.gif")
 
         End If
@@ -51,10 +51,10 @@ Partial Public Class Main
 
         If CBSubfolder.Checked = True Then
 
-            files2 = System.IO.Directory.GetFiles( _
+            files2 = Sagasu( _
                    m_DD, "*.bmp", System.IO.SearchOption.AllDirectories)
         Else
-            files2 = System.IO.Directory.GetFiles( _
+            files2 = Sagasu( _
                    m_DD, "*.bmp")
 
         End If
@@ -68,10 +68,10 @@ Partial Public Class Main
 
         If CBSubfolder.Checked = True Then
 
-            files3 = System.IO.Directory.GetFiles( _
+            files3 = Sagasu( _
                    m_DD, "*.png", System.IO.SearchOption.AllDirectories)
         Else
-            files3 = System.IO.Directory.GetFiles( _
+            files3 = Sagasu( _
                    m_DD, "*.png")
 
         End If
@@ -88,13 +88,13 @@ Partial Public Class Main
 
         If CBSubfolder.Checked = True Then
 
-            ' A three-letter extension pattern also matches longer extensions that begin with it,
-            ' so "*.tif" picks up .tiff files too. "*.jpg" does not match .jpeg, which is why jpeg
-            ' has its own search below.
-            files4 = System.IO.Directory.GetFiles( _
+            ' A three-letter extension pattern also matches longer extensions that begin with it
+            ' (see Sagasu), so "*.tif" picks up .tiff files too. "*.jpg" does not match .jpeg,
+            ' which is why jpeg has its own search below.
+            files4 = Sagasu( _
                    m_DD, "*.tif", System.IO.SearchOption.AllDirectories)
         Else
-            files4 = System.IO.Directory.GetFiles( _
+            files4 = Sagasu( _
                    m_DD, "*.tif")
 
         End If
@@ -111,10 +111,10 @@ Partial Public Class Main
 
         If CBSubfolder.Checked = True Then
 
-            files5 = System.IO.Directory.GetFiles( _
+            files5 = Sagasu( _
                    m_DD, "*.jpeg", System.IO.SearchOption.AllDirectories)
         Else
-            files5 = System.IO.Directory.GetFiles( _
+            files5 = Sagasu( _
                    m_DD, "*.jpeg")
 
         End If
@@ -133,6 +133,16 @@ Partial Public Class Main
         Dim count As Integer = ListBox1.Items.Count '一覧追加合計件数
         Label4.Text = count
     End Sub
+
+    ''' <summary>
+    ''' Directory.GetFiles as Windows matches these patterns ("*.jpg"): the extension without case,
+    ''' a three-letter one also taking longer extensions that begin with it. Mono matches the
+    ''' pattern with case and as written.
+    ''' </summary>
+    Private Function Sagasu(ByVal folder As String, ByVal pattern As String, Optional ByVal opt As SearchOption = SearchOption.TopDirectoryOnly) As String()
+        Dim ext As String = pattern.Substring(1)
+        Return Directory.GetFiles(folder, "*", opt).Where(Function(f) If(ext.Length = 4, Path.GetExtension(f).StartsWith(ext, StringComparison.OrdinalIgnoreCase), Path.GetExtension(f).Equals(ext, StringComparison.OrdinalIgnoreCase))).ToArray()
+    End Function
 
     Private Sub 画像確認ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Cpass.Checked = True Then
@@ -223,12 +233,13 @@ Partial Public Class Main
 
         If Cpass.Checked = True Then
 
-            ' Each pass removes the lowest selected row. The loop ends when no row is selected, so
-            ' the Else branch below is never reached inside it.
+            ' Each pass removes the highest selected row, so the rows still selected keep their
+            ' indexes (Mono does not shift them after RemoveAt). The loop ends when no row is
+            ' selected, so the Else branch below is never reached inside it.
             While ListBox1.SelectedIndex > -1
 
                 Dim selectedIndex As Integer
-                selectedIndex = ListBox1.SelectedIndex '選択したIndex番号を保存
+                selectedIndex = ListBox1.SelectedIndices(ListBox1.SelectedIndices.Count - 1) '選択したIndex番号を保存
 
                 If selectedIndex <> -1 Then '選択した行が−１でない場合
                     ListBox1.Items.RemoveAt(selectedIndex) '選択した行を削除

@@ -134,11 +134,11 @@ Partial Public Class Main
             ' deletes that index from both lists; Cpass only decides which list's selection drives
             ' the removal.
             If Cpass.Checked = True Then
-                ' Each pass removes the lowest selected row; with several rows selected the next
-                ' one then becomes SelectedIndex, so the loop ends only when nothing is left
-                ' selected.
+                ' Each pass removes the highest selected row, so the rows still selected keep
+                ' their indexes (Mono does not shift them after RemoveAt); the loop ends only when
+                ' nothing is left selected.
                 Do While ListBox1.SelectedIndex > -1
-                    i = ListBox1.SelectedIndex
+                    i = ListBox1.SelectedIndices(ListBox1.SelectedIndices.Count - 1)
                     If i <> -1 Then
                         ' These two RemoveAt calls must stay paired; dropping either one shifts
                         ' one list against the other, and every later index then points at a
@@ -552,67 +552,66 @@ Partial Public Class Main
     End Sub
     ''' <summary>
     ''' Empty text becomes "0" so the box never holds an empty string. Setting Text raises
-    ''' TextChanged again; that pass sees "0" and stops. With no Handles clause this runs only if
-    ''' attached elsewhere with AddHandler.
+    ''' TextChanged again; that pass sees "0" and stops.
     ''' </summary>
-    Private Sub TxtFree_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree.TextChanged
         If TxtFree.Text = "" Then TxtFree.Text = "0"
     End Sub
     ''' <summary>
     ''' Same empty-to-"0" rule for each of the other size boxes below.
     ''' </summary>
-    Private Sub TxtFreeB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFreeB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFreeB.TextChanged
         If TxtFreeB.Text = "" Then TxtFreeB.Text = "0"
     End Sub
-    Private Sub TxtFreeC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFreeC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFreeC.TextChanged
         If TxtFreeC.Text = "" Then TxtFreeC.Text = "0"
     End Sub
-    Private Sub TxtFree2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree2.TextChanged
         If TxtFree2.Text = "" Then TxtFree2.Text = "0"
     End Sub
-    Private Sub TxtFree2B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree2B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree2B.TextChanged
         If TxtFree2B.Text = "" Then TxtFree2B.Text = "0"
     End Sub
-    Private Sub TxtFree2C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree2C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree2C.TextChanged
         If TxtFree2C.Text = "" Then TxtFree2C.Text = "0"
     End Sub
-    Private Sub TxtFree3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree3.TextChanged
         If TxtFree3.Text = "" Then TxtFree3.Text = "0"
     End Sub
-    Private Sub TxtFree3B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree3B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree3B.TextChanged
         If TxtFree3B.Text = "" Then TxtFree3B.Text = "0"
     End Sub
-    Private Sub TxtFree3C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree3C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree3C.TextChanged
         If TxtFree3C.Text = "" Then TxtFree3C.Text = "0"
     End Sub
-    Private Sub TxtFree4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree4.TextChanged
         If TxtFree4.Text = "" Then TxtFree4.Text = "0"
     End Sub
-    Private Sub TxtFree4B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree4B_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree4B.TextChanged
         If TxtFree4B.Text = "" Then TxtFree4B.Text = "0"
     End Sub
-    Private Sub TxtFree4C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtFree4C_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtFree4C.TextChanged
         If TxtFree4C.Text = "" Then TxtFree4C.Text = "0"
     End Sub
-    Private Sub TxtPer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtPer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtPer.TextChanged
         If TxtPer.Text = "" Then TxtPer.Text = "0"
     End Sub
-    Private Sub TxtPerB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtPerB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtPerB.TextChanged
         If TxtPerB.Text = "" Then TxtPerB.Text = "0"
     End Sub
-    Private Sub TxtPerC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtPerC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtPerC.TextChanged
         If TxtPerC.Text = "" Then TxtPerC.Text = "0"
     End Sub
-    Private Sub Txt_W_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_W_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_W.TextChanged
         If Txt_W.Text = "" Then Txt_W.Text = "0"
     End Sub
-    Private Sub Txt_H_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_H_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_H.TextChanged
         If Txt_H.Text = "" Then Txt_H.Text = "0"
     End Sub
-    Private Sub Txt_WB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_WB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_WB.TextChanged
         If Txt_WB.Text = "" Then Txt_WB.Text = "0"
     End Sub
-    Private Sub Txt_HB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Txt_HB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_HB.TextChanged
         If Txt_HB.Text = "" Then Txt_HB.Text = "0"
     End Sub
 

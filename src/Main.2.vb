@@ -41,6 +41,7 @@ Partial Public Class Main
         BtnHenkan.Enabled = False
         Btnstop.Visible = True
         Btnstop.Enabled = True
+        Btnstop.BringToFront() ' It shares BtnHenkan's place in GP6 and lies beneath it.
         PB.Maximum = ListBox1.Items.Count
         PB.Value = 0
         m_Gashitu = CBcl.Text
@@ -74,12 +75,13 @@ Partial Public Class Main
             Directory.CreateDirectory(Dirr)
 
             'ファイル名
-            ' The Exif DateTimeOriginal (0x9003) of the source, where it has one.
+            ' The Exif DateTimeOriginal (0x9003) of the source, where it has one that is a date
+            ' ("0000:00:00 00:00:00", from a camera whose clock was never set, counts as none).
             Dim hasDate As Boolean = Array.IndexOf(srcBmp.PropertyIdList, &H9003) >= 0
             Dim taken As Date
             If hasDate Then
                 Dim s As String = System.Text.Encoding.ASCII.GetString(srcBmp.GetPropertyItem(&H9003).Value).Trim(vbNullChar)
-                taken = Date.ParseExact(s, "yyyy:MM:dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
+                hasDate = Date.TryParseExact(s, "yyyy:MM:dd HH:mm:ss", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, taken)
             End If
             FNE = Path.GetFileNameWithoutExtension(imgFile)
             If Opt(CBRename) Then FNE = TxtRename.Text & (n + 1).ToString("000")

@@ -8,7 +8,7 @@ Partial Public Class Main
     Private Sub BtnSouce_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSouce.Click
         'OpenFileDialogをインスタンス化
         Dim ofd As New OpenFileDialog()
-        ofd.Filter = "ピクチャファイル|*.BMP;*.GIF;*.JPG;*.JPEG;*.PNG;*.TIF;*.TIFF"
+        ofd.Filter = "ピクチャファイル|*.BMP;*.GIF;*.JPG;*.JPEG;*.PNG;*.TIF;*.TIFF;*.bmp;*.gif;*.jpg;*.jpeg;*.png;*.tif;*.tiff"
         ofd.RestoreDirectory = True
         ofd.Multiselect = True
         '最後に保存したフォルダを初期表示する(②)

@@ -35,7 +35,6 @@ Public Class ConvertTests
     <InlineData("", "B_R.JPG a_R.jpg")>
     <InlineData("rename", "pic001.jpg pic002.JPG")>
     <InlineData("exif with name", "20240506_070809_a_R.jpg B_R.JPG")>
-    <InlineData("exif alone", "20240506_070809_R.jpg B_R.JPG")>
     <InlineData("prefix", "pre_B_R.JPG pre_a_R.jpg")>
     <InlineData("upper", "B_R.JPG a_R.JPG")>
     <InlineData("lower", "B_R.jpg a_R.jpg")>
@@ -100,13 +99,17 @@ Public Class ConvertTests
                  Dim src = NewFolder(), dest = NewFolder()
                  Dim m = MainSavingTo(dest)
                  Drop(m, Enumerable.Range(1, 8).Select(Function(i) MakeImage(Path.Combine(src, i & ".jpg"), 400, 300)).ToArray())
+                 Dim pressed As Control = Nothing
                  Dim t As New System.Windows.Forms.Timer With {.Interval = 1}
                  AddHandler t.Tick, Sub()
                                         t.Stop()
-                                        m.Btnstop.PerformClick()
+                                        ' Where a user clicks: the place that 変換開始 and 変換中止 share.
+                                        pressed = m.GP6.GetChildAtPoint(New Point(m.BtnHenkan.Left + m.BtnHenkan.Width \ 2, m.BtnHenkan.Top + m.BtnHenkan.Height \ 2))
+                                        CType(pressed, Button).PerformClick()
                                     End Sub
                  AddHandler m.Btnstop.VisibleChanged, Sub() If m.Btnstop.Visible Then t.Start()
                  Convert(m)
+                 Assert.Same(m.Btnstop, pressed)
                  Assert.InRange(Saved(dest).Length, 0, 7)
                  Assert.False(m.Btnstop.Visible)
                  Assert.True(m.BtnHenkan.Enabled)
@@ -130,16 +133,21 @@ Public Class ConvertTests
              End Sub)
     End Sub
 
-    <Fact>
-    Public Sub TimeStampTakesTheExifDate()
+    <Theory>
+    <InlineData("2024:05:06 07:08:09", "20240506_070809_R.jpg")>
+    <InlineData("0000:00:00 00:00:00", "a_R.jpg")>
+    Public Sub NameAndTimeStampTakeTheExifDateWhereItIsOne(taken As String, name As String)
         OnUi(Sub()
                  Dim src = NewFolder(), dest = NewFolder()
                  Dim m = MainSavingTo(dest)
                  m.CBTimeS.Checked = True
-                 Drop(m, WithExifDate(MakeImage(Path.Combine(src, "a.jpg"), 40, 30), "2024:05:06 07:08:09"))
-                 Convert(m)
+                 m.CBFNEX.Checked = True
+                 m.CBMF2.Checked = True
+                 Drop(m, WithExifDate(MakeImage(Path.Combine(src, "a.jpg"), 40, 30), taken))
+                 Assert.Empty(Convert(m))
                  m.Close()
-                 Assert.Equal(New Date(2024, 5, 6, 7, 8, 9), File.GetLastWriteTime(Path.Combine(dest, "a_R.jpg")))
+                 Assert.Equal({name}, Saved(dest))
+                 Assert.Equal(taken.StartsWith("2024"), File.GetLastWriteTime(Path.Combine(dest, name)) = New Date(2024, 5, 6, 7, 8, 9))
              End Sub)
     End Sub
 

@@ -4,18 +4,35 @@ Public Class ListTests
         Return String.Join(" ", lb.Items.Cast(Of String)().Select(Function(f) Path.GetFileName(f)))
     End Function
 
+    ''' <summary>The file names that a file dialog's view shows.</summary>
+    Private Shared Function Shown(c As Control) As IEnumerable(Of String)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x Is ListView, CType(x, ListView).Items.Cast(Of ListViewItem)().Select(Function(i) i.Text), Shown(x)))
+    End Function
+
     <Fact>
     Public Sub FileChoiceListsThePickedFiles()
         OnUi(Sub()
                  Dim src = NewFolder()
                  Dim a = MakeImage(Path.Combine(src, "a.jpg"), 40, 30), b = MakeImage(Path.Combine(src, "b.png"), 40, 30)
+                 MakeImage(Path.Combine(src, "C.JPG"), 40, 30)
+                 File.WriteAllText(Path.Combine(src, "d.txt"), "not an image")
                  Dim m = MainWith("Step1", "key", src)
+                 Dim listed As String = ""
+                 ' Open is pressed after the dialog has made its thumbnails: pressed while Mono makes
+                 ' them, it waits on that thread forever.
                  Modals(Sub() m.BtnSouce.PerformClick(),
                         Sub(f)
-                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = """a.jpg"" ""b.png"""
-                            Press(f, "Open")
+                            Dim later As New System.Windows.Forms.Timer With {.Interval = 500}
+                            AddHandler later.Tick, Sub()
+                                                       later.Dispose()
+                                                       listed = String.Join(" ", Shown(f).OrderBy(Function(x) x, StringComparer.Ordinal))
+                                                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = """a.jpg"" ""b.png"""
+                                                       Press(f, "Open")
+                                                   End Sub
+                            later.Start()
                         End Sub)
                  m.Close()
+                 Assert.Equal("C.JPG a.jpg b.png", listed)
                  Assert.Equal({a, b}, m.ListBox1.Items.Cast(Of String)())
                  Assert.Equal({"a.jpg", "b.png"}, m.ListBox2.Items.Cast(Of String)())
                  Assert.Equal("2", m.Label4.Text)
@@ -24,16 +41,18 @@ Public Class ListTests
     End Sub
 
     <Theory>
-    <InlineData(False, "a.jpg b.png")>
-    <InlineData(True, "a.jpg d.jpg b.png")>
+    <InlineData(False, "G7.JPG b.png i9.tiff")>
+    <InlineData(True, "G7.JPG d.jpg b.png H8.PNG i9.tiff")>
     Public Sub FolderChoiceListsItsImages(subfolders As Boolean, listed As String)
         OnUi(Sub()
                  Dim src = NewFolder()
-                 MakeImage(Path.Combine(src, "a.jpg"), 40, 30)
+                 MakeImage(Path.Combine(src, "G7.JPG"), 40, 30)
                  MakeImage(Path.Combine(src, "b.png"), 40, 30)
+                 File.Copy(MakeImage(Path.Combine(src, "b.png"), 40, 30), Path.Combine(src, "i9.tiff"))
                  File.WriteAllText(Path.Combine(src, "c.txt"), "not an image")
                  Directory.CreateDirectory(Path.Combine(src, "sub"))
                  MakeImage(Path.Combine(src, "sub", "d.jpg"), 40, 30)
+                 MakeImage(Path.Combine(src, "sub", "H8.PNG"), 40, 30)
                  Dim m = MainWith("Step1", "key2", src)
                  m.CBSubfolder.Checked = subfolders
                  Dim seen = Modals(Sub() m.Button3.PerformClick(), Sub(f) Press(f, "OK"))
@@ -71,19 +90,21 @@ Public Class ListTests
     Public Sub RemovalKeepsBothListsAndTheCountInStep()
         OnUi(Sub()
                  Dim m = NewMain()
-                 Drop(m, "/p/1.jpg", "/p/2.jpg", "/p/3.jpg", "/p/4.jpg", "/p/5.jpg", "/p/6.jpg")
-                 m.ListBox1.SelectedIndex = 1
+                 Drop(m, "/p/1.jpg", "/p/2.jpg", "/p/3.jpg", "/p/4.jpg", "/p/5.jpg", "/p/6.jpg", "/p/7.jpg")
+                 m.ListBox1.SetSelected(0, True)
+                 m.ListBox1.SetSelected(2, True)
                  m.Button5.PerformClick()
-                 Assert.Equal("1.jpg 3.jpg 4.jpg 5.jpg 6.jpg", Names(m.ListBox2))
-                 m.ListBox1.SelectedIndex = 0
+                 Assert.Equal("2.jpg 4.jpg 5.jpg 6.jpg 7.jpg", Names(m.ListBox2))
+                 m.ListBox1.SetSelected(0, True)
+                 m.ListBox1.SetSelected(2, True)
                  Raise(m.ListBox1, "OnKeyDown", New KeyEventArgs(Keys.Delete))
-                 Assert.Equal("3.jpg 4.jpg 5.jpg 6.jpg", Names(m.ListBox2))
+                 Assert.Equal("4.jpg 6.jpg 7.jpg", Names(m.ListBox2))
                  m.Cpass.Checked = False
-                 m.ListBox2.SelectedIndex = 2
+                 m.ListBox2.SelectedIndex = 1
                  m.リストから削除ToolStripMenuItem.PerformClick()
-                 Assert.Equal("3.jpg 4.jpg 6.jpg", Names(m.ListBox1))
-                 Assert.Equal("3.jpg 4.jpg 6.jpg", Names(m.ListBox2))
-                 Assert.Equal("3", m.Label4.Text)
+                 Assert.Equal("4.jpg 7.jpg", Names(m.ListBox1))
+                 Assert.Equal("4.jpg 7.jpg", Names(m.ListBox2))
+                 Assert.Equal("2", m.Label4.Text)
                  Assert.Contains("対象ファイルを選択してください。", Modals(Sub() m.リストから削除ToolStripMenuItem.PerformClick()).Single())
                  m.BtnClear.PerformClick()
                  m.Close()

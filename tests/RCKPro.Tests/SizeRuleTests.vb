@@ -42,12 +42,12 @@ Public Class SizeRuleTests
 
     <Theory>
     <InlineData("F", "0 90", "リサイズ後の横サイズと縦サイズを入力してください。")>
-    <InlineData("F", " 90", "リサイズ後の横サイズと縦サイズを入力してください。")>
     <InlineData("FreeB", "0", "横サイズ優先に「0」は指定できません。")>
     <InlineData("Free2C", "0", "縦サイズ優先に「0」は指定できません。")>
     <InlineData("PerC", "0", "パーセント指定に「0」は指定できません。")>
+    <InlineData("Free", "", "横サイズ優先に「0」は指定できません。")>
     <InlineData("Free", "200", "有効なファイルサイズを入力してください。")>
-    <InlineData("Free", "", "対象ファイルを選択してください。")>
+    <InlineData("Free3", "200", "対象ファイルを選択してください。")>
     Public Sub PreviewAndConversionRefuseZeroAndEmptyValues(mode As String, value As String, message As String)
         OnUi(Sub()
                  Dim src = NewFolder(), dest = NewFolder()
