@@ -48,7 +48,7 @@ Public Class ListTests
                  Dim src = NewFolder()
                  MakeImage(Path.Combine(src, "G7.JPG"), 40, 30)
                  MakeImage(Path.Combine(src, "b.png"), 40, 30)
-                 File.Copy(MakeImage(Path.Combine(src, "b.png"), 40, 30), Path.Combine(src, "i9.tiff"))
+                 File.Copy(Path.Combine(src, "b.png"), Path.Combine(src, "i9.tiff"))
                  File.WriteAllText(Path.Combine(src, "c.txt"), "not an image")
                  Directory.CreateDirectory(Path.Combine(src, "sub"))
                  MakeImage(Path.Combine(src, "sub", "d.jpg"), 40, 30)
