@@ -447,6 +447,7 @@ Partial Public Class Main
         'Form3を手作りする場合
         Dim fm3 As New Form3()
         fm3.ShowDialog()
+        fm3.Dispose()
 
     End Sub
 

@@ -30,17 +30,17 @@ Partial Public Class Main
         Dim comment As String = ""
 
         If RBF.Checked = True Then
-            If Txt_W.Text = "" Then
+            If Not IsNumeric(Txt_W.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            ' The text is converted to a number for this comparison, so the empty check above must
-            ' stay first. Converting an empty string to a number throws.
+            ' The text is converted to a number for this comparison, so the number check above must
+            ' stay first. Converting empty or other text that is no number throws.
             If Txt_W.Text = 0 Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            If Txt_H.Text = "" Then
+            If Not IsNumeric(Txt_H.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -51,7 +51,7 @@ Partial Public Class Main
         End If
 
         If RBFB.Checked = True Then
-            If Txt_WB.Text = "" Then
+            If Not IsNumeric(Txt_WB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -59,7 +59,7 @@ Partial Public Class Main
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            If Txt_HB.Text = "" Then
+            If Not IsNumeric(Txt_HB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -70,94 +70,95 @@ Partial Public Class Main
         End If
 
         If RBFree.Checked = True Then
-            ' This compares text, so only the exact string "0" is caught here.
-            If TxtFree.Text = "0" Then
+            ' Text that is no number, or one that rounds below 1 (such as "00" or "0.4"), would fail
+            ' to convert or give a side of 0 below.
+            If Not IsNumeric(TxtFree.Text) OrElse CInt(TxtFree.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2.Checked = True Then
-            If TxtFree2.Text = "0" Then
+            If Not IsNumeric(TxtFree2.Text) OrElse CInt(TxtFree2.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3.Checked = True Then
-            If TxtFree3.Text = "0" Then
+            If Not IsNumeric(TxtFree3.Text) OrElse CInt(TxtFree3.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4.Checked = True Then
-            If TxtFree4.Text = "0" Then
+            If Not IsNumeric(TxtFree4.Text) OrElse CInt(TxtFree4.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPer.Checked = True Then
-            If TxtPer.Text = "0" Then
+            If Not IsNumeric(TxtPer.Text) OrElse CInt(TxtPer.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeB.Checked = True Then
-            If TxtFreeB.Text = "0" Then
+            If Not IsNumeric(TxtFreeB.Text) OrElse CInt(TxtFreeB.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2B.Checked = True Then
-            If TxtFree2B.Text = "0" Then
+            If Not IsNumeric(TxtFree2B.Text) OrElse CInt(TxtFree2B.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3B.Checked = True Then
-            If TxtFree3B.Text = "0" Then
+            If Not IsNumeric(TxtFree3B.Text) OrElse CInt(TxtFree3B.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4B.Checked = True Then
-            If TxtFree4B.Text = "0" Then
+            If Not IsNumeric(TxtFree4B.Text) OrElse CInt(TxtFree4B.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPerB.Checked = True Then
-            If TxtPerB.Text = "0" Then
+            If Not IsNumeric(TxtPerB.Text) OrElse CInt(TxtPerB.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeC.Checked = True Then
-            If TxtFreeC.Text = "0" Then
+            If Not IsNumeric(TxtFreeC.Text) OrElse CInt(TxtFreeC.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2C.Checked = True Then
-            If TxtFree2C.Text = "0" Then
+            If Not IsNumeric(TxtFree2C.Text) OrElse CInt(TxtFree2C.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3C.Checked = True Then
-            If TxtFree3C.Text = "0" Then
+            If Not IsNumeric(TxtFree3C.Text) OrElse CInt(TxtFree3C.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4C.Checked = True Then
-            If TxtFree4C.Text = "0" Then
+            If Not IsNumeric(TxtFree4C.Text) OrElse CInt(TxtFree4C.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPerC.Checked = True Then
-            If TxtPerC.Text = "0" Then
+            If Not IsNumeric(TxtPerC.Text) OrElse CInt(TxtPerC.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -198,6 +199,7 @@ Partial Public Class Main
         oryojiX = CInt(PB1.Image.Size.Width)
         Dim oryojiY As Integer
         oryojiY = CInt(PB1.Image.Size.Height)
+        PB1.Image.Dispose()
 
         Dim kaiten As Double
         ' Height-to-width ratio, used to derive the missing side. A 4000×3000 source gives 0.75; a
@@ -434,6 +436,9 @@ Partial Public Class Main
 
         g.PixelOffsetMode = PixelOffsetMode.HighQuality
         g.DrawImage(bmpnew, -m_sizeW, -m_sizeH, m_sizeW * 3, m_sizeH * 3)
+        g2.Dispose()
+        tBrush.Dispose()
+        bmpnew.Dispose()
 
 
         ' The centre tile of a TileFlipXY fill is the copy mirrored on both axes, so this 180°
@@ -480,6 +485,7 @@ AA:
                 comment = "  Exif継承：OFF"
 
             End If
+            img_oryzin.Dispose()
 
             ' ********************************************************************************************************************************************
             'ファイルサイズ指定があった場合の処理
@@ -493,7 +499,7 @@ AA:
                     Exit Sub
                 End If
 
-                If Txt_Size.Text = "" Then
+                If Not IsNumeric(Txt_Size.Text) Then
                     MsgBox("有効なファイルサイズを入力してください。", 48, "リサイズ超簡単！Pro")
                     Exit Sub
                 End If
@@ -560,6 +566,8 @@ Sakuin:
                 File_Kakunin.Label5.Text = "クロマサブサンプリング：" & HDQ
 
                 File_Kakunin.ShowDialog()
+                File_Kakunin.PictureBox1.Image.Dispose()
+                resizeImage.Dispose()
                 File_Kakunin.Dispose()
                 ' Both JPEG paths share one fixed temporary file name, removed once the dialog
                 ' closes.
@@ -675,6 +683,8 @@ Sakuin:
             File_Kakunin.Label5.Text = "クロマサブサンプリング：" & HDQ
 
             File_Kakunin.ShowDialog()
+            File_Kakunin.PictureBox1.Image.Dispose()
+            resizeImage.Dispose()
             File_Kakunin.Dispose()
             My.Computer.FileSystem.DeleteFile(file_temp_path2)
 
@@ -694,6 +704,8 @@ Sakuin:
         File_Kakunin.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
         File_Kakunin.Label2.Text = "オリジナル画像サイズ：" & Str(oryojiX) & "×" & Str(oryojiY)
         File_Kakunin.ShowDialog()
+        resizeImage.Dispose()
+        img_oryzin.Dispose()
         File_Kakunin.Dispose()
 
     End Sub

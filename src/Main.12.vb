@@ -166,6 +166,7 @@ Partial Public Class Main
 
             w = PB1.Image.Size.Width
             h = PB1.Image.Size.Height
+            PB1.Image.Dispose()
 
             ' Height is fixed at 180 px and the width keeps the aspect ratio. For example, a 1200
             ' x 800 image gives 180 / (800 / 1200) = 270 px wide.
@@ -180,6 +181,8 @@ Partial Public Class Main
 
             '画像を縮小して描画する（枠にピッタリになるように）
             g1.DrawImage(bmp, -2, -2, m_sizeW + 3, m_sizeH + 3)
+            g1.Dispose()
+            bmp.Dispose()
 
             Dim sf As New File_Kakunin
             sf.PictureBox1.Image = bmp1
@@ -190,6 +193,8 @@ Partial Public Class Main
             sf.Label1.Text = "縦優先［180ピクセル］で表示しています。"
 
             sf.ShowDialog() 'ダイアログ表示
+            bmp1.Dispose()
+            sf.Dispose()
         Else
             MsgBox("対象ファイルを選択してください。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
         End If

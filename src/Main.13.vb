@@ -28,17 +28,17 @@ Partial Public Class Main
         Dim saveExif As String = ""
 
         If RBF.Checked = True Then
-            If Txt_W.Text = "" Then
+            If Not IsNumeric(Txt_W.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            ' The empty check above must come first. Comparing "" with the number 0 would fail
-            ' converting the text rather than return False.
+            ' The number check above must come first. Comparing "" or other text that is no
+            ' number with the number 0 would fail converting the text rather than return False.
             If Txt_W.Text = 0 Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            If Txt_H.Text = "" Then
+            If Not IsNumeric(Txt_H.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -49,7 +49,7 @@ Partial Public Class Main
         End If
 
         If RBFB.Checked = True Then
-            If Txt_WB.Text = "" Then
+            If Not IsNumeric(Txt_WB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -57,7 +57,7 @@ Partial Public Class Main
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            If Txt_HB.Text = "" Then
+            If Not IsNumeric(Txt_HB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -67,96 +67,96 @@ Partial Public Class Main
             End If
         End If
         If RBFree.Checked = True Then
-            ' Only the exact text "0" is rejected here. The text is compared as a string, not
-            ' converted to a number.
-            If TxtFree.Text = "0" Then
+            ' Text that is no number, or that rounds below 1 ("00", "0.4"), is rejected here, as
+            ' the sizes below convert it to a whole number.
+            If Not IsNumeric(TxtFree.Text) OrElse CInt(TxtFree.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2.Checked = True Then
-            If TxtFree2.Text = "0" Then
+            If Not IsNumeric(TxtFree2.Text) OrElse CInt(TxtFree2.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3.Checked = True Then
-            If TxtFree3.Text = "0" Then
+            If Not IsNumeric(TxtFree3.Text) OrElse CInt(TxtFree3.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4.Checked = True Then
-            If TxtFree4.Text = "0" Then
+            If Not IsNumeric(TxtFree4.Text) OrElse CInt(TxtFree4.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPer.Checked = True Then
-            If TxtPer.Text = "0" Then
+            If Not IsNumeric(TxtPer.Text) OrElse CInt(TxtPer.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFreeB.Checked = True Then
-            If TxtFreeB.Text = "0" Then
+            If Not IsNumeric(TxtFreeB.Text) OrElse CInt(TxtFreeB.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2B.Checked = True Then
-            If TxtFree2B.Text = "0" Then
+            If Not IsNumeric(TxtFree2B.Text) OrElse CInt(TxtFree2B.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3B.Checked = True Then
-            If TxtFree3B.Text = "0" Then
+            If Not IsNumeric(TxtFree3B.Text) OrElse CInt(TxtFree3B.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4B.Checked = True Then
-            If TxtFree4B.Text = "0" Then
+            If Not IsNumeric(TxtFree4B.Text) OrElse CInt(TxtFree4B.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPerB.Checked = True Then
-            If TxtPerB.Text = "0" Then
+            If Not IsNumeric(TxtPerB.Text) OrElse CInt(TxtPerB.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFreeC.Checked = True Then
-            If TxtFreeC.Text = "0" Then
+            If Not IsNumeric(TxtFreeC.Text) OrElse CInt(TxtFreeC.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2C.Checked = True Then
-            If TxtFree2C.Text = "0" Then
+            If Not IsNumeric(TxtFree2C.Text) OrElse CInt(TxtFree2C.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3C.Checked = True Then
-            If TxtFree3C.Text = "0" Then
+            If Not IsNumeric(TxtFree3C.Text) OrElse CInt(TxtFree3C.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4C.Checked = True Then
-            If TxtFree4C.Text = "0" Then
+            If Not IsNumeric(TxtFree4C.Text) OrElse CInt(TxtFree4C.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPerC.Checked = True Then
-            If TxtPerC.Text = "0" Then
+            If Not IsNumeric(TxtPerC.Text) OrElse CInt(TxtPerC.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -186,6 +186,7 @@ Partial Public Class Main
 
             Dim Hr As Integer = PB1.Image.Size.Width
             Dim Tk As Integer = PB1.Image.Size.Height
+            Me.PB1.Image.Dispose()
             ' Height divided by width gives the ratio used to derive the missing side. For
             ' example, 4000 × 3000 gives 0.75, so a width of 800 yields a height of 600.
             Dim Bex As Double = CDbl(Tk) / CDbl(Hr)
@@ -398,6 +399,9 @@ Partial Public Class Main
                 ' the edges then samples mirrored copies of the edge pixels instead of empty
                 ' space.
                 g.DrawImage(Bound, m_sizeW * -1, m_sizeH * -1, m_sizeW * 3, m_sizeH * 3) '描画
+                Gb.Dispose()
+                tb.Dispose()
+                Bound.Dispose()
                 ' With TileFlipXY the centre of the 3 × 3 grid is the copy flipped in both axes,
                 ' so this flips the result back upright. Dropping this step leaves the preview
                 ' upside down and mirrored.
@@ -430,6 +434,7 @@ Partial Public Class Main
                 If CBCS.Checked Then
                     saveExif = "  Exif継承：OFF"
                 End If
+                Bmp.Dispose()
                 ' Target-size mode shows its own dialog and returns. The fixed-quality code below
                 ' runs only when this box is unchecked.
                 If CB_SIZE.Checked = True Then
@@ -437,7 +442,7 @@ Partial Public Class Main
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
-                    If Txt_Size.Text = "" Then
+                    If Not IsNumeric(Txt_Size.Text) Then
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
@@ -482,6 +487,8 @@ Partial Public Class Main
                     Fkak.Label3.Text = "ファイルサイズ：" & Str(FlenS) & "KB" & "  保存品質：" & Str(saveQ) & saveExif
                     Fkak.Label5.Text = "クロマサブサンプリング：" & jpgCS
                     Fkak.ShowDialog()
+                    Fkak.PictureBox1.Image.Dispose()
+                    Bm2.Dispose()
                     Fkak.Dispose()
                     ' ファイルを削除
                     My.Computer.FileSystem.DeleteFile(filePath)
@@ -556,6 +563,8 @@ Partial Public Class Main
                 Fkak.Label3.Text = "ファイルサイズ：" & Str(Flen) & "KB" & "  保存品質：" & Str(saveQ) & saveExif
                 Fkak.Label5.Text = "クロマサブサンプリング：" & jpgCS
                 Fkak.ShowDialog()
+                Fkak.PictureBox1.Image.Dispose()
+                Bm2.Dispose()
                 Fkak.Dispose()
                 ' ファイルを削除
                 My.Computer.FileSystem.DeleteFile(filePath2)
@@ -569,6 +578,8 @@ Partial Public Class Main
                 Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                 Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(Hr) & "×" & Str(Tk)
                 Fkak.ShowDialog()
+                Bm2.Dispose()
+                Bmp.Dispose()
                 Fkak.Dispose()
             End If
 
@@ -609,6 +620,8 @@ Partial Public Class Main
             ' Drawing 2 pixels up and left and 3 pixels larger pushes the semi-transparent edge
             ' that interpolation produces outside Bm2.
             g.DrawImage(Bmp, -2, -2, m_sizeW + 3, m_sizeH + 3) '描画
+            g.Dispose()
+            Bmp.Dispose()
 
             Dim Fkak As New File_Kakunin()
             Fkak.PictureBox1.Image = Bm2
@@ -617,6 +630,8 @@ Partial Public Class Main
             Fkak.Text = "画像確認 [ " & files2 & " ] "
             Fkak.Label1.Text = "縦優先［180ピクセル］で表示しています。"
             Fkak.ShowDialog()
+            Bm2.Dispose()
+            Fkak.Dispose()
 
         Else
             MsgBox("対象ファイルを選択してください。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")

@@ -12,22 +12,8 @@ Partial Public Class Main
     ''' 「変換中止」 (canceled) or at a failed save (errocr).
     ''' </summary>
     Private Sub BtnHenkan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHenkan.Click
-        ' The same checks and messages as the previews, for the fields of the checked mode.
-        If (RBF.Checked AndAlso (Txt_W.Text = "" OrElse Txt_W.Text = 0 OrElse Txt_H.Text = "" OrElse Txt_H.Text = 0)) OrElse
-           (RBFB.Checked AndAlso (Txt_WB.Text = "" OrElse Txt_WB.Text = 0 OrElse Txt_HB.Text = "" OrElse Txt_HB.Text = 0)) Then
-            MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-            Exit Sub
-        End If
-        Dim zeroChecks(,) As Object = {{RBFree, TxtFree, "横サイズ優先"}, {RBFree2, TxtFree2, "縦サイズ優先"}, {RBFree3, TxtFree3, "長辺サイズ優先"}, {RBFree4, TxtFree4, "短辺サイズ優先"}, {RBPer, TxtPer, "パーセント指定"},
-                                       {RBFreeB, TxtFreeB, "横サイズ優先"}, {RBFree2B, TxtFree2B, "縦サイズ優先"}, {RBFree3B, TxtFree3B, "長辺サイズ優先"}, {RBFree4B, TxtFree4B, "短辺サイズ優先"}, {RBPerB, TxtPerB, "パーセント指定"},
-                                       {RBFreeC, TxtFreeC, "横サイズ優先"}, {RBFree2C, TxtFree2C, "縦サイズ優先"}, {RBFree3C, TxtFree3C, "長辺サイズ優先"}, {RBFree4C, TxtFree4C, "短辺サイズ優先"}, {RBPerC, TxtPerC, "パーセント指定"}}
-        For i As Integer = 0 To zeroChecks.GetUpperBound(0)
-            If zeroChecks(i, 0).Checked AndAlso zeroChecks(i, 1).Text = "0" Then
-                MsgBox(zeroChecks(i, 2) & "に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-                Exit Sub
-            End If
-        Next
-        If RBJpg.Checked AndAlso Opt(CB_SIZE) AndAlso (Txt_Size.Text = "0" OrElse Txt_Size.Text = "") Then
+        If Not SizeKakunin() Then Exit Sub
+        If RBJpg.Checked AndAlso Opt(CB_SIZE) AndAlso (Txt_Size.Text = "0" OrElse Not IsNumeric(Txt_Size.Text)) Then
             MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
             Exit Sub
         End If
@@ -191,6 +177,28 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
+    ''' The size checks and messages of the previews, for the fields of the checked mode: False,
+    ''' after the message, where a field holds no number or one that makes a side 0.
+    ''' </summary>
+    Private Function SizeKakunin() As Boolean
+        If (RBF.Checked AndAlso (Not IsNumeric(Txt_W.Text) OrElse Txt_W.Text = 0 OrElse Not IsNumeric(Txt_H.Text) OrElse Txt_H.Text = 0)) OrElse
+           (RBFB.Checked AndAlso (Not IsNumeric(Txt_WB.Text) OrElse Txt_WB.Text = 0 OrElse Not IsNumeric(Txt_HB.Text) OrElse Txt_HB.Text = 0)) Then
+            MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
+            Return False
+        End If
+        Dim zeroChecks(,) As Object = {{RBFree, TxtFree, "横サイズ優先"}, {RBFree2, TxtFree2, "縦サイズ優先"}, {RBFree3, TxtFree3, "長辺サイズ優先"}, {RBFree4, TxtFree4, "短辺サイズ優先"}, {RBPer, TxtPer, "パーセント指定"},
+                                       {RBFreeB, TxtFreeB, "横サイズ優先"}, {RBFree2B, TxtFree2B, "縦サイズ優先"}, {RBFree3B, TxtFree3B, "長辺サイズ優先"}, {RBFree4B, TxtFree4B, "短辺サイズ優先"}, {RBPerB, TxtPerB, "パーセント指定"},
+                                       {RBFreeC, TxtFreeC, "横サイズ優先"}, {RBFree2C, TxtFree2C, "縦サイズ優先"}, {RBFree3C, TxtFree3C, "長辺サイズ優先"}, {RBFree4C, TxtFree4C, "短辺サイズ優先"}, {RBPerC, TxtPerC, "パーセント指定"}}
+        For i As Integer = 0 To zeroChecks.GetUpperBound(0)
+            If zeroChecks(i, 0).Checked AndAlso (Not IsNumeric(zeroChecks(i, 1).Text) OrElse CInt(zeroChecks(i, 1).Text) < 1) Then
+                MsgBox(zeroChecks(i, 2) & "に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
+    ''' <summary>
     ''' An option counts only while its box is both checked and enabled.
     ''' </summary>
     Private Function Opt(ByVal box As CheckBox) As Boolean
@@ -262,7 +270,9 @@ Partial Public Class Main
         Else
             Dim tmpimg As New Bitmap(srcBmp.Width * 3, srcBmp.Height * 3)
             Dim t2 As Graphics = Graphics.FromImage(tmpimg)
-            t2.FillRectangle(New TextureBrush(srcBmp, Drawing2D.WrapMode.TileFlipXY), New Rectangle(0, 0, srcBmp.Width * 3, srcBmp.Height * 3))
+            Dim brush As New TextureBrush(srcBmp, Drawing2D.WrapMode.TileFlipXY)
+            t2.FillRectangle(brush, New Rectangle(0, 0, srcBmp.Width * 3, srcBmp.Height * 3))
+            brush.Dispose()
             t2.Dispose()
             t.DrawImage(tmpimg, m_sizeW * -1, m_sizeH * -1, m_sizeW * 3, m_sizeH * 3)
             newImage.RotateFlip(RotateFlipType.Rotate180FlipNone)

@@ -27,6 +27,7 @@ Partial Public Class Main
         Dim window As New Form3()
         ' ShowDialog is modal, so this handler returns only after Form3 closes.
         window.ShowDialog()
+        window.Dispose()
     End Sub
 
     ''' <summary>

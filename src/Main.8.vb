@@ -29,7 +29,7 @@ Partial Public Class Main
         Dim exine As String = ""
 
         If RBF.Checked = True Then
-            If Txt_W.Text = "" Then
+            If Not IsNumeric(Txt_W.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -40,7 +40,7 @@ Partial Public Class Main
                 Exit Sub
             End If
 
-            If Txt_H.Text = "" Then
+            If Not IsNumeric(Txt_H.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -51,7 +51,7 @@ Partial Public Class Main
         End If
 
         If RBFB.Checked = True Then
-            If Txt_WB.Text = "" Then
+            If Not IsNumeric(Txt_WB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -60,7 +60,7 @@ Partial Public Class Main
                 Exit Sub
             End If
 
-            If Txt_HB.Text = "" Then
+            If Not IsNumeric(Txt_HB.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -71,107 +71,107 @@ Partial Public Class Main
         End If
 
         If RBFree.Checked = True Then
-            ' Only the exact text "0" is rejected in these modes; the value is converted later
-            ' with CInt.
-            If TxtFree.Text = "0" Then
+            ' Text that is no number, or that CInt rounds below 1 ("00", "0.4"), is rejected in
+            ' these modes; the value is converted later with CInt.
+            If Not IsNumeric(TxtFree.Text) OrElse CInt(TxtFree.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree2.Checked = True Then
-            If TxtFree2.Text = "0" Then
+            If Not IsNumeric(TxtFree2.Text) OrElse CInt(TxtFree2.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree3.Checked = True Then
-            If TxtFree3.Text = "0" Then
+            If Not IsNumeric(TxtFree3.Text) OrElse CInt(TxtFree3.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree4.Checked = True Then
-            If TxtFree4.Text = "0" Then
+            If Not IsNumeric(TxtFree4.Text) OrElse CInt(TxtFree4.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPer.Checked = True Then
-            If TxtPer.Text = "0" Then
+            If Not IsNumeric(TxtPer.Text) OrElse CInt(TxtPer.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeB.Checked = True Then
-            If TxtFreeB.Text = "0" Then
+            If Not IsNumeric(TxtFreeB.Text) OrElse CInt(TxtFreeB.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree2B.Checked = True Then
-            If TxtFree2B.Text = "0" Then
+            If Not IsNumeric(TxtFree2B.Text) OrElse CInt(TxtFree2B.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree3B.Checked = True Then
-            If TxtFree3B.Text = "0" Then
+            If Not IsNumeric(TxtFree3B.Text) OrElse CInt(TxtFree3B.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree4B.Checked = True Then
-            If TxtFree4B.Text = "0" Then
+            If Not IsNumeric(TxtFree4B.Text) OrElse CInt(TxtFree4B.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPerB.Checked = True Then
-            If TxtPerB.Text = "0" Then
+            If Not IsNumeric(TxtPerB.Text) OrElse CInt(TxtPerB.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeC.Checked = True Then
-            If TxtFreeC.Text = "0" Then
+            If Not IsNumeric(TxtFreeC.Text) OrElse CInt(TxtFreeC.Text) < 1 Then
                 MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree2C.Checked = True Then
-            If TxtFree2C.Text = "0" Then
+            If Not IsNumeric(TxtFree2C.Text) OrElse CInt(TxtFree2C.Text) < 1 Then
                 MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree3C.Checked = True Then
-            If TxtFree3C.Text = "0" Then
+            If Not IsNumeric(TxtFree3C.Text) OrElse CInt(TxtFree3C.Text) < 1 Then
                 MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFree4C.Checked = True Then
-            If TxtFree4C.Text = "0" Then
+            If Not IsNumeric(TxtFree4C.Text) OrElse CInt(TxtFree4C.Text) < 1 Then
                 MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBPerC.Checked = True Then
-            If TxtPerC.Text = "0" Then
+            If Not IsNumeric(TxtPerC.Text) OrElse CInt(TxtPerC.Text) < 1 Then
                 MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -206,6 +206,7 @@ Partial Public Class Main
             ' and Exif.
             Dim sizeW As Integer = PB1.Image.Size.Width
             Dim sizeH As Integer = PB1.Image.Size.Height
+            PB1.Image.Dispose()
             ' Height over width. For 4000x3000 this is 0.75, so a width of 800 gives a height of
             ' 600; above 1 means portrait.
             Dim jhs As Double = (sizeH / sizeW)
@@ -458,6 +459,9 @@ Partial Public Class Main
                 ' 800x600 target it covers -800..1600 by -600..1200, so only the middle tile lands
                 ' on the output.
                 t.DrawImage(tmpimg, m_sizeW * -1, m_sizeH * -1, m_sizeW * 3, m_sizeH * 3)
+                t2.Dispose()
+                textBrush.Dispose()
+                tmpimg.Dispose()
                 ' With TileFlipXY the middle tile is mirrored on both axes, which equals a 180°
                 ' turn; this rotation restores the original orientation.
                 newImage.RotateFlip(RotateFlipType.Rotate180FlipNone)
@@ -489,13 +493,14 @@ Partial Public Class Main
                     ' says. This string starts with a full-width space.
                     exine = "　Exif継承：OFF"
                 End If
+                srcBmp.Dispose()
 
                 If CB_SIZE.Checked = True Then
                     If Txt_Size.Text = "0" Then
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
-                    If Txt_Size.Text = "" Then
+                    If Not IsNumeric(Txt_Size.Text) Then
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
@@ -545,6 +550,8 @@ checkend:
                     ff.Label3.Text = "ファイルサイズ：" & Str(ec) & "KB  保存品質：" & Str(txlt) & exine
                     ff.Label5.Text = "クロマサブサンプリング：" & csdp
                     ff.ShowDialog()
+                    ff.PictureBox1.Image.Dispose()
+                    newImage.Dispose()
                     ff.Dispose()
                     My.Computer.FileSystem.DeleteFile(fp)
 
@@ -615,6 +622,8 @@ checkend:
                     ff.Label3.Text = "ファイルサイズ：" & Str(ec) & "KB  保存品質：" & Str(txlt) & exine
                     ff.Label5.Text = "クロマサブサンプリング：" & csdp
                     ff.ShowDialog()
+                    ff.PictureBox1.Image.Dispose()
+                    newImage.Dispose()
                     ff.Dispose()
                     My.Computer.FileSystem.DeleteFile(fp)
                 End If
@@ -628,6 +637,8 @@ checkend:
                 ff.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                 ff.Label2.Text = "オリジナル画像サイズ：" & Str(sizeW) & "×" & Str(sizeH)
                 ff.ShowDialog()
+                newImage.Dispose()
+                srcBmp.Dispose()
                 ff.Dispose()
             End If
         Else

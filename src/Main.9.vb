@@ -23,10 +23,10 @@ Partial Public Class Main
         Dim quality As Integer
 
         If Me.RBF.Checked = True Then
-            ' The empty check has to come before the comparison with 0, because that comparison
-            ' converts the text to a number and throws on an empty string; any other non-numeric
-            ' text also throws there.
-            If Me.Txt_W.Text = "" Then
+            ' The number check has to come before the comparison with 0, because that comparison
+            ' converts the text to a number and throws on an empty string or any other text that
+            ' is no number.
+            If Not IsNumeric(Me.Txt_W.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -34,7 +34,7 @@ Partial Public Class Main
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            If Me.Txt_H.Text = "" Then
+            If Not IsNumeric(Me.Txt_H.Text) Then
                 MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
@@ -44,6 +44,7 @@ Partial Public Class Main
             End If
 
         End If
+        If Not SizeKakunin() Then Exit Sub
 
         ' The index may come from either list, but the file is always read from ListBox1. This
         ' works because both lists receive and lose the same items in the same order.
@@ -64,6 +65,10 @@ Partial Public Class Main
 
             '選択している画像をロードする
             myVar = Me.ListBox1.Items(value1)
+            If System.IO.File.Exists(myVar) = False Then
+                MsgBox("' " & myVar & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
+                Exit Sub
+            End If
             myBMP = New Bitmap(myVar)
 
             '元の画像を表示
@@ -72,6 +77,7 @@ Partial Public Class Main
             'オリジナル画像のサイズを取得
             Dim srcW As Integer = Me.PB1.Image.Size.Width
             Dim srcH As Integer = Me.PB1.Image.Size.Height
+            Me.PB1.Image.Dispose()
             ' Height over width as a Double, e.g. 4000x3000 gives 0.75; every proportional mode
             ' derives the missing side from it.
             Dim aspect As Double = srcH / srcW
@@ -322,6 +328,9 @@ Partial Public Class Main
                 '最初に左端上にずらして描画し、
                 '回転して４隅に元画像が来るようにする
                 drawG.DrawImage(temp, CInt(m_sizeW * -1), CInt(m_sizeH * -1), CInt(m_sizeW * 3), CInt(m_sizeH * 3))
+                tempG.Dispose()
+                tempBrush.Dispose()
+                temp.Dispose()
 
                 ' TileFlipXY mirrors every other tile on both axes, so the middle tile of the 3x3
                 ' fill is upside down and mirrored; flipping the whole result on X and Y restores
@@ -358,13 +367,14 @@ Partial Public Class Main
                 Else
                     wExif = "  Exif継承：OFF"
                 End If
+                myBMP.Dispose()
 
                 If Me.CB_SIZE.Checked = True Then
                     If Me.Txt_Size.Text = "0" Then
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
-                    If Me.Txt_Size.Text = "" Then
+                    If Not IsNumeric(Me.Txt_Size.Text) Then
                         MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                         Exit Sub
                     End If
@@ -410,6 +420,8 @@ Partial Public Class Main
                     myForm2.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
 
                     myForm2.ShowDialog()
+                    myForm2.PictureBox1.Image.Dispose()
+                    drawBMP.Dispose()
                     myForm2.Dispose()
 
                 Else
@@ -438,6 +450,8 @@ Partial Public Class Main
                     myForm2.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
 
                     myForm2.ShowDialog()
+                    myForm2.PictureBox1.Image.Dispose()
+                    drawBMP.Dispose()
                     myForm2.Dispose()
                 End If
 
@@ -451,6 +465,8 @@ Partial Public Class Main
                 myForm2.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
 
                 myForm2.ShowDialog()
+                drawBMP.Dispose()
+                myBMP.Dispose()
                 myForm2.Dispose()
 
             End If

@@ -10,7 +10,7 @@ Public Class PreviewTests
         Return String.Join(" ", Enumerable.Range(0, b(i + 9)).Select(Function(c) Hex(b(i + 11 + 3 * c))))
     End Function
 
-    Private Shared Function Preview(m As RCKPro.Main, entry As String, Optional look As Action(Of File_Kakunin) = Nothing) As List(Of String)
+    Friend Shared Function Preview(m As RCKPro.Main, entry As String, Optional look As Action(Of File_Kakunin) = Nothing) As List(Of String)
         Return Modals(Sub()
                           Select Case entry
                               Case "Kakunin" : m.Kakunin.PerformClick()
@@ -37,14 +37,36 @@ Public Class PreviewTests
                  Drop(m, MakeImage(Path.Combine(NewFolder(), "a.jpg"), 400, 300))
                  m.ListBox1.SelectedIndex = 0
                  m.ListBox2.SelectedIndex = 0
-                 Dim shown As Image = Nothing
-                 Dim seen = Preview(m, entry, Sub(f) shown = f.PictureBox1.Image)
+                 Dim shownSize As Size, shownFormat As Imaging.PixelFormat
+                 Dim seen = Preview(m, entry, Sub(f)
+                                                  shownSize = f.PictureBox1.Image.Size
+                                                  shownFormat = f.PictureBox1.Image.PixelFormat
+                                              End Sub)
                  m.Close()
                  Assert.Single(seen)
                  Assert.Contains("［ 640× 480］で表示しています。", seen(0))
                  Assert.Contains("オリジナル画像サイズ： 400× 300", seen(0))
-                 Assert.Equal(New Size(640, 480), shown.Size)
-                 Assert.Equal(Imaging.PixelFormat.Format32bppArgb, shown.PixelFormat)
+                 Assert.Equal(New Size(640, 480), shownSize)
+                 Assert.Equal(Imaging.PixelFormat.Format32bppArgb, shownFormat)
+             End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("Kakunin")>
+    <InlineData("ListBox1")>
+    <InlineData("ListBox2")>
+    <InlineData("Menu")>
+    Public Sub PreviewOfAFileGoneSinceItWasListedSaysSo(entry As String)
+        OnUi(Sub()
+                 Dim m = NewMain()
+                 Dim gone = MakeImage(Path.Combine(NewFolder(), "a.jpg"), 40, 30)
+                 Drop(m, gone)
+                 m.ListBox1.SelectedIndex = 0
+                 m.ListBox2.SelectedIndex = 0
+                 File.Delete(gone)
+                 Dim seen = Preview(m, entry)
+                 m.Close()
+                 Assert.Contains("' " & gone & "' は存在しません。", seen.Single())
              End Sub)
     End Sub
 

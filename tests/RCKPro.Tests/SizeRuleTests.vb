@@ -46,22 +46,27 @@ Public Class SizeRuleTests
     <InlineData("Free2C", "0", "縦サイズ優先に「0」は指定できません。")>
     <InlineData("PerC", "0", "パーセント指定に「0」は指定できません。")>
     <InlineData("Free", "", "横サイズ優先に「0」は指定できません。")>
+    <InlineData("F", "12O 90", "リサイズ後の横サイズと縦サイズを入力してください。")>
+    <InlineData("Free3", "2OO", "長辺サイズ優先に「0」は指定できません。")>
+    <InlineData("Per", "0.4", "パーセント指定に「0」は指定できません。")>
     <InlineData("Free", "200", "有効なファイルサイズを入力してください。")>
+    <InlineData("Free", "200", "有効なファイルサイズを入力してください。", "2OO")>
     <InlineData("Free3", "200", "対象ファイルを選択してください。")>
-    Public Sub PreviewAndConversionRefuseZeroAndEmptyValues(mode As String, value As String, message As String)
+    Public Sub PreviewAndConversionRefuseZeroEmptyAndNonNumericValues(mode As String, value As String, message As String, Optional size As String = "")
         OnUi(Sub()
                  Dim src = NewFolder(), dest = NewFolder()
                  Dim m = SecondTab(dest, mode, value)
-                 If message.StartsWith("有効") Then m.CB_SIZE.Checked = True : m.Txt_Size.Text = ""
+                 If message.StartsWith("有効") Then m.CB_SIZE.Checked = True : m.Txt_Size.Text = size
                  If Not message.StartsWith("対象") Then
                      Drop(m, MakeImage(Path.Combine(src, "a.jpg"), 40, 30))
                      m.ListBox1.SelectedIndex = 0
+                     m.ListBox2.SelectedIndex = 0
                  End If
-                 Dim preview = Modals(Sub() m.Kakunin.PerformClick())
+                 Dim previews = {"Kakunin", "ListBox1", "ListBox2", "Menu"}.Select(Function(entry) PreviewTests.Preview(m, entry).Single()).ToList()
                  Dim convert = Modals(Sub() m.BtnHenkan.PerformClick())
                  m.TabC.SelectedIndex = 0
                  m.Close()
-                 Assert.Contains(message, preview.Single())
+                 Assert.All(previews, Sub(seen) Assert.Contains(message, seen))
                  Assert.Contains(message, convert.Single())
                  Assert.Empty(Directory.GetFiles(dest))
              End Sub)
