@@ -410,7 +410,7 @@ Partial Public Class Main
         If CBBEST.Checked = False Then
 
             'HighQualityBicubicを指定
-            g.InterpolationMode = CInt(m_Hokan)
+            g.InterpolationMode = m_Hokan
             g.PixelOffsetMode = PixelOffsetMode.HighQuality
 
             g.DrawImage(img_oryzin, 0, 0, m_sizeW, m_sizeH)
@@ -424,7 +424,7 @@ Partial Public Class Main
         ' Best-quality path: the source is tiled 3×3 with mirrored neighbours and drawn at three
         ' times the target size, offset so the centre tile covers the output exactly.
         ' Interpolation at the borders then samples mirrored pixels instead of empty space.
-        g.InterpolationMode = CInt(m_Hokan)
+        g.InterpolationMode = m_Hokan
 
         Dim bmpnew As Bitmap
         bmpnew = New Bitmap(img_oryzin.Width * 3, img_oryzin.Height * 3)

@@ -66,13 +66,13 @@ Partial Public Class Main
     End Sub
 
     Private Sub RB1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB1.CheckedChanged
-        ' m_Hokan is a String, so 7 and 6 are stored as "7" and "6". Checked is not read, so this
-        ' also runs when RB1 is being cleared; the value left is from the handler that runs last.
-        m_Hokan = 7
+        ' Checked is not read, so this also runs when RB1 is being cleared; the value left is from
+        ' the handler that runs last.
+        m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
     End Sub
 
     Private Sub RB2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB2.CheckedChanged
-        m_Hokan = 6
+        m_Hokan = Drawing2D.InterpolationMode.HighQualityBilinear
     End Sub
 
     Private Sub CBBEST_Click(sender As System.Object, e As System.EventArgs) Handles CBBEST.Click

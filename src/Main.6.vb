@@ -867,24 +867,24 @@ Partial Public Class Main
         End Select
 
 
-        ' Stored values 1 to 4 all give the same result, RB1 checked and m_Hokan = 7. Any other
-        ' value leaves both unchanged.
+        ' Stored values 1 to 4 all give the same result, RB1 checked and m_Hokan =
+        ' HighQualityBicubic. Any other value leaves both unchanged.
         Select Case r6
             Case 1
                 RB1.Checked = True
-                m_Hokan = 7
+                m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
 
             Case 2
                 RB1.Checked = True
-                m_Hokan = 7
+                m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
 
             Case 3
                 RB1.Checked = True
-                m_Hokan = 7
+                m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
 
             Case 4
                 RB1.Checked = True
-                m_Hokan = 7
+                m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
 
         End Select
 

@@ -4,23 +4,22 @@ Partial Public Class Main
 #Region " Windows フォーム デザイナで生成されたコード "
 
     ''' <summary>
-    ''' Each option stores its own quality code. The codes do not follow option order: RB3 stores 4
-    ''' and RB4 stores 5.
+    ''' Each option stores its own interpolation mode.
     ''' </summary>
     Private Sub RB1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB1.Click
-        m_Hokan = 7
+        m_Hokan = Drawing2D.InterpolationMode.HighQualityBicubic
     End Sub
 
     Private Sub RB2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB2.Click
-        m_Hokan = 6
+        m_Hokan = Drawing2D.InterpolationMode.HighQualityBilinear
     End Sub
 
     Private Sub RB3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB3.Click
-        m_Hokan = 4
+        m_Hokan = Drawing2D.InterpolationMode.Bicubic
     End Sub
 
     Private Sub RB4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RB4.Click
-        m_Hokan = 5
+        m_Hokan = Drawing2D.InterpolationMode.NearestNeighbor
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -297,8 +297,6 @@ Partial Public Class Main
 
             'CheckBox-3がOFFの場合
             If Me.CBBEST.Checked = False Then
-                ' m_Hokan is converted implicitly to the InterpolationMode enum, so it has to hold
-                ' the enum's numeric value as text.
                 drawG.InterpolationMode = m_Hokan
 
                 '縮小してもアンチエイリアスしない

@@ -11,10 +11,9 @@ Partial Public Class Main
     Dim m_sizeH As Integer
 
     ''' <summary>
-    ''' The String starts as Nothing and the Integer starts at 0. Calling a String method on the
-    ''' first before it is assigned throws NullReferenceException.
+    ''' Both start at 0 (InterpolationMode.Default) until assigned.
     ''' </summary>
-    Dim m_Hokan As String
+    Dim m_Hokan As Drawing2D.InterpolationMode
     Dim m_Gashitu As Integer
 
     ''' <summary>
