@@ -7,7 +7,7 @@ Partial Public Class Main
     ''' variable keeps whatever value it already had. Text boxes are saved as typed, including empty
     ''' strings.
     ''' </summary>
-    Private Sub Form1_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub Main_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
         reg1 = m_MotoDir
 
         ' reg2 stores 1, 2 or 3 for RBMotoR, RBDR or RBCustom.

@@ -14,7 +14,7 @@ Partial Public Class Main
     ''' JPEG output it first writes a temporary file so the dialog can report the real file size and
     ''' quality.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kakunin.Click
+    Private Sub Kakunin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kakunin.Click
 
         'HDQクロマサブサンプリングを選択されていたら
         Dim HDQ As String

@@ -9,7 +9,7 @@ Partial Public Class Main
     ''' <summary>
     ''' 「変換開始」: resizes every file of ListBox1 in list order and saves it with the chosen name,
     ''' format and options, then does what 「処理後」 asks. The run stops at a missing file, at
-    ''' 「変換中止」 (canceled) or at a failed save (errocr).
+    ''' 「変換中止」 (canceled) or at a failed save (errorOccurred).
     ''' </summary>
     Private Sub BtnHenkan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHenkan.Click
         If Not SizeKakunin() Then Exit Sub
@@ -23,7 +23,7 @@ Partial Public Class Main
         End If
 
         canceled = False
-        errocr = False
+        errorOccurred = False
         BtnHenkan.Enabled = False
         Btnstop.Visible = True
         Btnstop.Enabled = True
@@ -39,7 +39,7 @@ Partial Public Class Main
 
         For n As Integer = 0 To ListBox1.Items.Count - 1
             Application.DoEvents()
-            If canceled Or errocr Then Exit For
+            If canceled Or errorOccurred Then Exit For
             Dim imgFile As String = CStr(ListBox1.Items(n))
             If Not File.Exists(imgFile) Then
                 MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
@@ -104,7 +104,7 @@ Partial Public Class Main
                     Do
                         quality -= 1
                         SaveJPGWithCompressionSetting(newImage, savePath, quality)
-                    Loop While quality > 1 AndAlso Not errocr AndAlso New FileInfo(savePath).Length >= yoso
+                    Loop While quality > 1 AndAlso Not errorOccurred AndAlso New FileInfo(savePath).Length >= yoso
                 ElseIf Opt(CBCS) Then
                     Dim yh As Integer = 0
                     Select Case CBhdq.Text
@@ -124,7 +124,7 @@ Partial Public Class Main
             End If
             newImage.Dispose()
             srcBmp.Dispose()
-            If errocr Then Exit For
+            If errorOccurred Then Exit For
 
             If Opt(CBTimeS) AndAlso hasDate Then
                 File.SetCreationTime(savePath, taken)

@@ -11,7 +11,7 @@ Partial Public Class Main
     ''' Restores the settings saved in the registry at the last exit into the controls. It also sets
     ''' which input boxes are enabled so that they match the restored check boxes and radios.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '位置
         If Me.Location.X <= 0 Or Me.Location.Y <= 0 Then

@@ -295,10 +295,10 @@ Partial Public Class Main
     Friend WithEvents RBMoto As System.Windows.Forms.RadioButton
     Friend WithEvents Label3 As System.Windows.Forms.Label
     ''' <summary>
-    ''' Both flags start False and, as instance fields, keep their value for the life of the form. A
-    ''' value set during one run is still there at the next run unless something resets it.
+    ''' Set by SaveJPGWithCompressionSetting when a save fails; 変換開始 clears it at the start of
+    ''' each run.
     ''' </summary>
-    Dim errocr As Boolean
+    Dim errorOccurred As Boolean
 #End Region
 
 End Class

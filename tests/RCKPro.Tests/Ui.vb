@@ -43,7 +43,7 @@ Friend Module Ui
         If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
 
-    ''' <summary>Clears the saved settings, so that Form1_Load restores its defaults.</summary>
+    ''' <summary>Clears the saved settings, so that Main_Load restores its defaults.</summary>
     Sub ClearSettings()
         Try
             DeleteSetting("RCKP")
@@ -52,7 +52,7 @@ Friend Module Ui
         RCKPro.My.MySettings.Default.tab = 0
     End Sub
 
-    ''' <summary>A Main as My.Forms makes it, shown, so Form1_Load has run.</summary>
+    ''' <summary>A Main as My.Forms makes it, shown, so Main_Load has run.</summary>
     Function NewMain(Optional clear As Boolean = True) As RCKPro.Main
         If clear Then ClearSettings()
         Dim m As New RCKPro.Main()
