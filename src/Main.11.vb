@@ -25,8 +25,8 @@ Partial Public Class Main
         End If
 
         Dim jpegsize As Integer
-        Dim jpegsit As Integer
-        Dim seti As Integer
+        Dim sizeKB As Integer
+        Dim quality As Integer
         Dim comment As String = ""
 
         If RBF.Checked = True Then
@@ -189,30 +189,30 @@ Partial Public Class Main
             Exit Sub
         End If
 
-        Dim img_oryzin As System.Drawing.Bitmap
+        Dim srcBmp As System.Drawing.Bitmap
         ' The source is opened twice: this bitmap feeds drawing and metadata copying, while PB1's
         ' copy supplies the original dimensions.
-        img_oryzin = New Bitmap(f)
+        srcBmp = New Bitmap(f)
 
         PB1.Image = Image.FromFile(f)
-        Dim oryojiX As Integer
-        oryojiX = CInt(PB1.Image.Size.Width)
-        Dim oryojiY As Integer
-        oryojiY = CInt(PB1.Image.Size.Height)
+        Dim srcW As Integer
+        srcW = CInt(PB1.Image.Size.Width)
+        Dim srcH As Integer
+        srcH = CInt(PB1.Image.Size.Height)
         PB1.Image.Dispose()
 
-        Dim kaiten As Double
+        Dim aspect As Double
         ' Height-to-width ratio, used to derive the missing side. A 4000×3000 source gives 0.75; a
         ' portrait 3000×4000 gives about 1.33.
-        kaiten = oryojiY / oryojiX
+        aspect = srcH / srcW
 
         ' Tab 0 uses fixed presets and tab 1 uses the custom modes. Any other tab leaves m_sizeW
         ' and m_sizeH at whatever the previous call set.
         If TabC.SelectedIndex = 0 Then
             If RBMoto.Checked = True Then
-                m_sizeW = oryojiX
-                ' Equals oryojiY apart from rounding of the ratio.
-                m_sizeH = oryojiX * kaiten
+                m_sizeW = srcW
+                ' Equals srcH apart from rounding of the ratio.
+                m_sizeH = srcW * aspect
             End If
             If RBUXGA.Checked = True Then
                 ' Presets are fixed landscape sizes and ignore the source aspect ratio. The "32"
@@ -294,111 +294,111 @@ Partial Public Class Main
             If RBFree.Checked = True Then
                 m_sizeW = TxtFree.Text
                 ' For example, a width of 800 on a 0.75-ratio source gives a height of 600.
-                m_sizeH = m_sizeW * kaiten
+                m_sizeH = m_sizeW * aspect
             End If
             If RBFreeB.Checked = True Then
                 m_sizeW = TxtFreeB.Text
-                m_sizeH = m_sizeW * kaiten
+                m_sizeH = m_sizeW * aspect
             End If
             If RBFreeC.Checked = True Then
                 m_sizeW = TxtFreeC.Text
-                m_sizeH = m_sizeW * kaiten
+                m_sizeH = m_sizeW * aspect
             End If
             If RBFree2.Checked = True Then
                 m_sizeH = TxtFree2.Text
-                m_sizeW = m_sizeH / kaiten
+                m_sizeW = m_sizeH / aspect
             End If
             If RBFree2B.Checked = True Then
                 m_sizeH = TxtFree2B.Text
-                m_sizeW = m_sizeH / kaiten
+                m_sizeW = m_sizeH / aspect
             End If
             If RBFree2C.Checked = True Then
                 m_sizeH = TxtFree2C.Text
-                m_sizeW = m_sizeH / kaiten
+                m_sizeW = m_sizeH / aspect
             End If
             If RBFree3.Checked = True Then
                 Dim f3 As Double
-                f3 = kaiten
+                f3 = aspect
                 ' A ratio above 1 means the source is portrait, so the entered long-side value
                 ' becomes the height. With 3000×4000 and 1000 entered, the result is 750×1000. A
                 ' square source takes the width branch.
                 If f3 > 1 Then
                     m_sizeH = TxtFree3.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 ElseIf f3 <= 1 Then
                     m_sizeW = TxtFree3.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree3B.Checked = True Then
                 Dim f3 As Double
-                f3 = kaiten
+                f3 = aspect
                 If f3 > 1 Then
                     m_sizeH = TxtFree3B.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 ElseIf f3 <= 1 Then
                     m_sizeW = TxtFree3B.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree3C.Checked = True Then
                 Dim f3 As Double
-                f3 = kaiten
+                f3 = aspect
                 If f3 > 1 Then
                     m_sizeH = TxtFree3C.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 ElseIf f3 <= 1 Then
                     m_sizeW = TxtFree3C.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree4.Checked = True Then
                 Dim f4 As Double
-                f4 = kaiten
+                f4 = aspect
                 ' Mirror of the long-side rule: for a portrait source the entered short-side value
                 ' becomes the width. With 3000×4000 and 750 entered, the result is 750×1000.
                 If f4 > 1 Then
                     m_sizeW = TxtFree4.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 ElseIf f4 <= 1 Then
                     m_sizeH = TxtFree4.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 End If
             End If
             If RBFree4B.Checked = True Then
                 Dim f4 As Double
-                f4 = kaiten
+                f4 = aspect
                 If f4 > 1 Then
                     m_sizeW = TxtFree4B.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 ElseIf f4 <= 1 Then
                     m_sizeH = TxtFree4B.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 End If
             End If
             If RBFree4C.Checked = True Then
                 Dim f4 As Double
-                f4 = kaiten
+                f4 = aspect
                 If f4 > 1 Then
                     m_sizeW = TxtFree4C.Text
-                    m_sizeH = m_sizeW * kaiten
+                    m_sizeH = m_sizeW * aspect
                 ElseIf f4 <= 1 Then
                     m_sizeH = TxtFree4C.Text
-                    m_sizeW = m_sizeH / kaiten
+                    m_sizeW = m_sizeH / aspect
                 End If
             End If
             If RBPer.Checked = True Then
                 ' For example, a 4000-pixel width at 50 gives 4000 × 50 × 0.01 = 2000.
-                m_sizeW = oryojiX * CInt(TxtPer.Text) * 0.01
-                m_sizeH = oryojiY * CInt(TxtPer.Text) * 0.01
+                m_sizeW = srcW * CInt(TxtPer.Text) * 0.01
+                m_sizeH = srcH * CInt(TxtPer.Text) * 0.01
             End If
             If RBPerB.Checked = True Then
-                m_sizeW = oryojiX * CInt(TxtPerB.Text) * 0.01
-                m_sizeH = oryojiY * CInt(TxtPerB.Text) * 0.01
+                m_sizeW = srcW * CInt(TxtPerB.Text) * 0.01
+                m_sizeH = srcH * CInt(TxtPerB.Text) * 0.01
             End If
             If RBPerC.Checked = True Then
-                m_sizeW = oryojiX * CInt(TxtPerC.Text) * 0.01
-                m_sizeH = oryojiY * CInt(TxtPerC.Text) * 0.01
+                m_sizeW = srcW * CInt(TxtPerC.Text) * 0.01
+                m_sizeH = srcH * CInt(TxtPerC.Text) * 0.01
             End If
         End If
 
@@ -413,7 +413,7 @@ Partial Public Class Main
             g.InterpolationMode = m_Hokan
             g.PixelOffsetMode = PixelOffsetMode.HighQuality
 
-            g.DrawImage(img_oryzin, 0, 0, m_sizeW, m_sizeH)
+            g.DrawImage(srcBmp, 0, 0, m_sizeW, m_sizeH)
 
             g.Dispose()
 
@@ -427,12 +427,12 @@ Partial Public Class Main
         g.InterpolationMode = m_Hokan
 
         Dim bmpnew As Bitmap
-        bmpnew = New Bitmap(img_oryzin.Width * 3, img_oryzin.Height * 3)
+        bmpnew = New Bitmap(srcBmp.Width * 3, srcBmp.Height * 3)
 
         Dim g2 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmpnew)
-        Dim tBrush As New TextureBrush(img_oryzin, WrapMode.TileFlipXY)
+        Dim tBrush As New TextureBrush(srcBmp, WrapMode.TileFlipXY)
 
-        g2.FillRectangle(tBrush, New Rectangle(0, 0, img_oryzin.Width * 3, img_oryzin.Height * 3))
+        g2.FillRectangle(tBrush, New Rectangle(0, 0, srcBmp.Width * 3, srcBmp.Height * 3))
 
         g.PixelOffsetMode = PixelOffsetMode.HighQuality
         g.DrawImage(bmpnew, -m_sizeW, -m_sizeH, m_sizeW * 3, m_sizeH * 3)
@@ -449,7 +449,7 @@ Partial Public Class Main
 
 AA:
 
-        Dim File_Kakunin As File_Kakunin = New File_Kakunin
+        Dim Fkak As New File_Kakunin
 
         If RBJpg.Checked = True Then
 
@@ -461,7 +461,7 @@ AA:
 
                 'EXIFを継承する場合
                 Dim pi As PropertyItem
-                For Each pi In img_oryzin.PropertyItems
+                For Each pi In srcBmp.PropertyItems
                     If pi.Type = 2 Then
                         Dim enc As Encoding = Encoding.ASCII
                         Dim s As String = enc.GetString(pi.Value)
@@ -485,7 +485,7 @@ AA:
                 comment = "  Exif継承：OFF"
 
             End If
-            img_oryzin.Dispose()
+            srcBmp.Dispose()
 
             ' ********************************************************************************************************************************************
             'ファイルサイズ指定があった場合の処理
@@ -517,7 +517,7 @@ AA:
 
                 ' Starts one above 100 because the loop decrements before encoding, so the first
                 ' attempt uses quality 100.
-                seti = 101
+                quality = 101
 
 Chiisaku:
 
@@ -525,17 +525,17 @@ Chiisaku:
                 ' target, re-encoding the same temporary file each time. That is up to 100
                 ' encodes. This search always uses SaveJPGWithCompressionSetting, whatever CBCS
                 ' says.
-                seti = seti - 1
+                quality = quality - 1
 
                 'コントロールに画像を指定する
-                SaveJPGWithCompressionSetting(resizeImage, file_temp_path, seti)
+                SaveJPGWithCompressionSetting(resizeImage, file_temp_path, quality)
 
                 Dim fi As New System.IO.FileInfo(file_temp_path)
                 jpegsize = fi.Length
 
                 ' Quality 1 ends the search even when the file is still too large, so the reported
                 ' size can exceed the target.
-                If seti = 1 Then
+                If quality = 1 Then
                     GoTo Sakuin
                 End If
 
@@ -547,28 +547,28 @@ Chiisaku:
 Sakuin:
 
                 'コントロールに画像を指定する
-                File_Kakunin.PictureBox1.Image = Image.FromFile(file_temp_path)
+                Fkak.PictureBox1.Image = Image.FromFile(file_temp_path)
 
                 ' CInt rounds to the nearest whole KB, with halves going to the even number:
                 ' 205312 bytes is 200.5 KB and shows as 200.
-                jpegsit = CInt(jpegsize / 1024)
+                sizeKB = CInt(jpegsize / 1024)
 
                 Dim file_moto_nasi As String
                 file_moto_nasi = IO.Path.GetFileName(f)
-                File_Kakunin.Text = "画像確認 [ " & file_moto_nasi & " ] "
+                Fkak.Text = "画像確認 [ " & file_moto_nasi & " ] "
 
                 'ラベルに縦横サイズを表示
-                File_Kakunin.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-                File_Kakunin.Label2.Text = "オリジナル画像サイズ：" & Str(oryojiX) & "×" & Str(oryojiY)
-                File_Kakunin.Label3.Text = "ファイルサイズ：" & Str(jpegsit) & "KB  保存品質：" & Str(seti) & comment
+                Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+                Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+                Fkak.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB  保存品質：" & Str(quality) & comment
 
                 'HDQ
-                File_Kakunin.Label5.Text = "クロマサブサンプリング：" & HDQ
+                Fkak.Label5.Text = "クロマサブサンプリング：" & HDQ
 
-                File_Kakunin.ShowDialog()
-                File_Kakunin.PictureBox1.Image.Dispose()
+                Fkak.ShowDialog()
+                Fkak.PictureBox1.Image.Dispose()
                 resizeImage.Dispose()
-                File_Kakunin.Dispose()
+                Fkak.Dispose()
                 ' Both JPEG paths share one fixed temporary file name, removed once the dialog
                 ' closes.
                 My.Computer.FileSystem.DeleteFile(file_temp_path)
@@ -592,7 +592,7 @@ Sakuin:
             Dim jipinb As Integer
             ' The quality comes from the CBcl text and is used for both encoders.
             jipinb = CBcl.Text
-            seti = jipinb
+            quality = jipinb
 
             '-------------------------------------------------
             '　メモリに占める割合
@@ -600,7 +600,7 @@ Sakuin:
             '　８メガ　　　23％　　　46MB
             '-------------------------------------------------
 
-            Dim cchd As Object
+            Dim param As Object
 
             Dim _YHSamp As Integer
             Dim _YVSamp As Integer
@@ -639,7 +639,7 @@ Sakuin:
 
             End Select
 
-            cchd = New BitMiracle.LibJpeg.CompressionParameters() With {
+            param = New BitMiracle.LibJpeg.CompressionParameters() With {
             .Subsampling = BitMiracle.LibJpeg.Subsampling.Ratio420,
             .YHSamp = _YHSamp, _
             .YVSamp = _YVSamp, _
@@ -647,7 +647,7 @@ Sakuin:
             .CbVSamp = _CbVSamp, _
             .CrHSamp = _CrHSamp, _
             .CrVSamp = _CrVSamp, _
-            .Quality = seti, _
+            .Quality = quality, _
             .SmoothingFactor = 0, _
             .SimpleProgressive = False _
                     }
@@ -655,37 +655,37 @@ Sakuin:
             'コントロールに画像を指定する
             If CBCS.Checked = True Then
 
-                Dim jaHP As New BitMiracle.LibJpeg.JpegHelper
-                jaHP.save(resizeImage, file_temp_path2, cchd)
+                Dim jp As New BitMiracle.LibJpeg.JpegHelper
+                jp.save(resizeImage, file_temp_path2, param)
 
             Else
-                SaveJPGWithCompressionSetting(resizeImage, file_temp_path2, seti)
+                SaveJPGWithCompressionSetting(resizeImage, file_temp_path2, quality)
             End If
 
             Dim fi2 As New System.IO.FileInfo(file_temp_path2)
             jpegsize = fi2.Length
 
             'コントロールに画像を指定する
-            File_Kakunin.PictureBox1.Image = Image.FromFile(file_temp_path2)
+            Fkak.PictureBox1.Image = Image.FromFile(file_temp_path2)
 
-            jpegsit = CInt(jpegsize / 1024)
+            sizeKB = CInt(jpegsize / 1024)
 
             Dim file_moto_nasi2 As String
             file_moto_nasi2 = IO.Path.GetFileName(f)
-            File_Kakunin.Text = "画像確認 [ " & file_moto_nasi2 & " ] "
+            Fkak.Text = "画像確認 [ " & file_moto_nasi2 & " ] "
 
             'ラベルに縦横サイズを表示
-            File_Kakunin.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-            File_Kakunin.Label2.Text = "オリジナル画像サイズ：" & Str(oryojiX) & "×" & Str(oryojiY)
-            File_Kakunin.Label3.Text = "ファイルサイズ：" & Str(jpegsit) & "KB  保存品質：" & Str(seti) & comment
+            Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+            Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+            Fkak.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB  保存品質：" & Str(quality) & comment
 
             'HDQ
-            File_Kakunin.Label5.Text = "クロマサブサンプリング：" & HDQ
+            Fkak.Label5.Text = "クロマサブサンプリング：" & HDQ
 
-            File_Kakunin.ShowDialog()
-            File_Kakunin.PictureBox1.Image.Dispose()
+            Fkak.ShowDialog()
+            Fkak.PictureBox1.Image.Dispose()
             resizeImage.Dispose()
-            File_Kakunin.Dispose()
+            Fkak.Dispose()
             My.Computer.FileSystem.DeleteFile(file_temp_path2)
 
             Exit Sub
@@ -693,20 +693,20 @@ Sakuin:
         End If
 
         'コントロールに画像を指定する
-        File_Kakunin.PictureBox1.Image = resizeImage
+        Fkak.PictureBox1.Image = resizeImage
 
         ' Non-JPEG output shows the in-memory bitmap directly, with no file size or quality line.
         Dim file_moto_nasi3 As String
         file_moto_nasi3 = IO.Path.GetFileName(f)
-        File_Kakunin.Text = "画像確認 [ " & file_moto_nasi3 & " ] "
+        Fkak.Text = "画像確認 [ " & file_moto_nasi3 & " ] "
 
         'ラベルに縦横サイズを表示
-        File_Kakunin.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-        File_Kakunin.Label2.Text = "オリジナル画像サイズ：" & Str(oryojiX) & "×" & Str(oryojiY)
-        File_Kakunin.ShowDialog()
+        Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+        Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+        Fkak.ShowDialog()
         resizeImage.Dispose()
-        img_oryzin.Dispose()
-        File_Kakunin.Dispose()
+        srcBmp.Dispose()
+        Fkak.Dispose()
 
     End Sub
 

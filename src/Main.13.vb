@@ -171,18 +171,18 @@ Partial Public Class Main
         ' A SelectedIndex of -1 means nothing is selected in the chosen list.
         If value1 <> -1 Then
             Cursor.Current = Cursors.WaitCursor
-            Dim value As String = ListBox1.Items.Item(value1)
+            Dim imgFile As String = ListBox1.Items.Item(value1)
 
             ' The file may have been moved or deleted since it was listed. Checking here shows a
             ' message instead of letting the Bitmap constructor fail.
-            If System.IO.File.Exists(value) = False Then
-                MsgBox("' " & value & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
+            If System.IO.File.Exists(imgFile) = False Then
+                MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
                 canceled = True
                 Exit Sub
             End If
-            Dim Bmp As New Bitmap(value) 'ビットマップデータ作成
+            Dim Bmp As New Bitmap(imgFile) 'ビットマップデータ作成
 
-            Me.PB1.Image = Image.FromFile(value)
+            Me.PB1.Image = Image.FromFile(imgFile)
 
             Dim Hr As Integer = PB1.Image.Size.Width
             Dim Tk As Integer = PB1.Image.Size.Height
@@ -478,8 +478,8 @@ Partial Public Class Main
                     ' file previewed above.
                     saveQ = i
                     ' ファイル名取得'
-                    Dim files2S As String = System.IO.Path.GetFileName(value)
-                    Fkak.Text = "画像確認 [ " & files2S & " ] "
+                    Dim shownName As String = System.IO.Path.GetFileName(imgFile)
+                    Fkak.Text = "画像確認 [ " & shownName & " ] "
                     ' Str puts a leading space before non-negative numbers, which adds padding
                     ' inside the brackets.
                     Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
@@ -556,8 +556,8 @@ Partial Public Class Main
                 Fkak.PictureBox1.Image = Image.FromFile(filePath2)
                 Dim Flen As Integer = fileLen / 1024
                 ' ファイル名取得'
-                Dim files2 As String = System.IO.Path.GetFileName(value)
-                Fkak.Text = "画像確認 [ " & files2 & " ] "
+                Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
+                Fkak.Text = "画像確認 [ " & sFNAM & " ] "
                 Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                 Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(Hr) & "×" & Str(Tk)
                 Fkak.Label3.Text = "ファイルサイズ：" & Str(Flen) & "KB" & "  保存品質：" & Str(saveQ) & saveExif
@@ -573,8 +573,8 @@ Partial Public Class Main
                 ' quality is shown.
                 Fkak.PictureBox1.Image = Bm2
                 ' ファイル名取得'
-                Dim files2 As String = System.IO.Path.GetFileName(value)
-                Fkak.Text = "画像確認 [ " & files2 & " ] "
+                Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
+                Fkak.Text = "画像確認 [ " & sFNAM & " ] "
                 Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                 Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(Hr) & "×" & Str(Tk)
                 Fkak.ShowDialog()
@@ -597,10 +597,10 @@ Partial Public Class Main
 
         If value1 <> -1 Then
             Cursor.Current = Cursors.WaitCursor
-            Dim value As String = ListBox1.Items.Item(value1)
-            Dim Bmp As New Bitmap(value) 'ビットマップデータ作成
+            Dim imgFile As String = ListBox1.Items.Item(value1)
+            Dim Bmp As New Bitmap(imgFile) 'ビットマップデータ作成
 
-            Me.PB1.Image = Image.FromFile(value)
+            Me.PB1.Image = Image.FromFile(imgFile)
 
             Dim Hr As Integer = PB1.Image.Size.Width
             Dim Tk As Integer = PB1.Image.Size.Height
@@ -626,8 +626,8 @@ Partial Public Class Main
             Dim Fkak As New File_Kakunin()
             Fkak.PictureBox1.Image = Bm2
             ' ファイル名取得'
-            Dim files2 As String = System.IO.Path.GetFileName(value)
-            Fkak.Text = "画像確認 [ " & files2 & " ] "
+            Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
+            Fkak.Text = "画像確認 [ " & sFNAM & " ] "
             Fkak.Label1.Text = "縦優先［180ピクセル］で表示しています。"
             Fkak.ShowDialog()
             Bm2.Dispose()

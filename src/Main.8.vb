@@ -15,18 +15,18 @@ Partial Public Class Main
     ''' </summary>
     Private Sub ListBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.DoubleClick
 
-        Dim csdp As String
+        Dim chroma As String
         If CBCS.Checked = True Then
-            csdp = CBhdq.Text
+            chroma = CBhdq.Text
         Else
             ' This text only feeds the dialog label; without CBCS the JPEG is not written through
             ' the subsampling path.
-            csdp = "4:2:0"
+            chroma = "4:2:0"
         End If
 
-        Dim txlt As Integer
+        Dim quality As Integer
         Dim j As Integer
-        Dim exine As String = ""
+        Dim exifLabel As String = ""
 
         If RBF.Checked = True Then
             If Not IsNumeric(Txt_W.Text) Then
@@ -471,7 +471,7 @@ Partial Public Class Main
             If RBJpg.Checked = True Then
                 If CBExif.Checked = True Then
                     Dim propItem As System.Drawing.Imaging.PropertyItem
-                    exine = "  Exif継承：ON"
+                    exifLabel = "  Exif継承：ON"
                     ' Copies every property item, including Exif, onto the new bitmap so the
                     ' encoder can write it into the JPEG.
                     For Each propItem In srcBmp.PropertyItems
@@ -485,13 +485,13 @@ Partial Public Class Main
                         End If
                     Next
                 Else
-                    exine = "  Exif継承：OFF"
+                    exifLabel = "  Exif継承：OFF"
                 End If
 
                 If CBCS.Checked = True Then
                     ' With custom subsampling the label always reports Exif OFF, whatever CBExif
                     ' says. This string starts with a full-width space.
-                    exine = "　Exif継承：OFF"
+                    exifLabel = "　Exif継承：OFF"
                 End If
                 srcBmp.Dispose()
 
@@ -515,19 +515,19 @@ Partial Public Class Main
                     ' backslash, which Windows accepts.
                     Dim fp As String = tempPath & "\" & fn
                     ' Starts at 101 so the first pass encodes at quality 100.
-                    txlt = 101
+                    quality = 101
 
 Start:
                     ' Quality drops by 1 for each encode, so reaching the target can take up to
                     ' 100 encodes of the full image.
-                    txlt -= 1
-                    SaveJPGWithCompressionSetting(newImage, fp, Val(txlt))
-                    Dim proi As New System.IO.FileInfo(fp)
-                    j = proi.Length
+                    quality -= 1
+                    SaveJPGWithCompressionSetting(newImage, fp, Val(quality))
+                    Dim fi As New System.IO.FileInfo(fp)
+                    j = fi.Length
 
                     ' Quality 1 is the floor; the file kept at that point may still be over the
                     ' target.
-                    If txlt = 1 Then
+                    If quality = 1 Then
                         GoTo checkend
                     End If
                     ' The loop stops at the first quality whose file is under the target. For a
@@ -541,14 +541,14 @@ checkend:
 
                     ' Integer assignment rounds the KB figure: 1536 bytes gives 2 KB, and 2560
                     ' gives 2 by banker's rounding.
-                    Dim ec As Integer = j / 1024
-                    Dim tex As String = Path.GetFileName(imgFile)
+                    Dim sizeKB As Integer = j / 1024
+                    Dim fileName As String = Path.GetFileName(imgFile)
 
-                    ff.Text = "画像確認 [ " & tex & " ] "
+                    ff.Text = "画像確認 [ " & fileName & " ] "
                     ff.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                     ff.Label2.Text = "オリジナル画像サイズ：" & Str(sizeW) & "×" & Str(sizeH)
-                    ff.Label3.Text = "ファイルサイズ：" & Str(ec) & "KB  保存品質：" & Str(txlt) & exine
-                    ff.Label5.Text = "クロマサブサンプリング：" & csdp
+                    ff.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB  保存品質：" & Str(quality) & exifLabel
+                    ff.Label5.Text = "クロマサブサンプリング：" & chroma
                     ff.ShowDialog()
                     ff.PictureBox1.Image.Dispose()
                     newImage.Dispose()
@@ -608,19 +608,19 @@ checkend:
                     End If
 
 
-                    Dim proi As New System.IO.FileInfo(fp)
-                    j = proi.Length
+                    Dim fi As New System.IO.FileInfo(fp)
+                    j = fi.Length
                     ' The label shows the quality that was asked for; this path never searches for
                     ' a quality.
-                    txlt = resz
+                    quality = resz
                     ff.PictureBox1.Image = Image.FromFile(fp)
-                    Dim ec As Integer = j / 1024
-                    Dim tex As String = Path.GetFileName(imgFile)
-                    ff.Text = "画像確認 [ " & tex & " ] "
+                    Dim sizeKB As Integer = j / 1024
+                    Dim fileName As String = Path.GetFileName(imgFile)
+                    ff.Text = "画像確認 [ " & fileName & " ] "
                     ff.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                     ff.Label2.Text = "オリジナル画像サイズ：" & Str(sizeW) & "×" & Str(sizeH)
-                    ff.Label3.Text = "ファイルサイズ：" & Str(ec) & "KB  保存品質：" & Str(txlt) & exine
-                    ff.Label5.Text = "クロマサブサンプリング：" & csdp
+                    ff.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB  保存品質：" & Str(quality) & exifLabel
+                    ff.Label5.Text = "クロマサブサンプリング：" & chroma
                     ff.ShowDialog()
                     ff.PictureBox1.Image.Dispose()
                     newImage.Dispose()
@@ -632,8 +632,8 @@ checkend:
                 ' Non-JPEG output is shown straight from memory, so there is no file size or
                 ' quality line.
                 ff.PictureBox1.Image = newImage
-                Dim tex As String = Path.GetFileName(imgFile)
-                ff.Text = "画像確認 [ " & tex & " ] "
+                Dim fileName As String = Path.GetFileName(imgFile)
+                ff.Text = "画像確認 [ " & fileName & " ] "
                 ff.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
                 ff.Label2.Text = "オリジナル画像サイズ：" & Str(sizeW) & "×" & Str(sizeH)
                 ff.ShowDialog()

@@ -19,7 +19,7 @@ Partial Public Class Main
         Dim FileSize As Integer
         Dim wExif As String = ""
 
-        Dim ffSIZE As Integer
+        Dim targetSize As Integer
         Dim quality As Integer
 
         If Me.RBF.Checked = True Then
@@ -60,19 +60,19 @@ Partial Public Class Main
             Cursor.Current = Cursors.WaitCursor
 
 
-            Dim myVar As String
-            Dim myBMP As Bitmap
+            Dim imgFile As String
+            Dim srcBmp As Bitmap
 
             '選択している画像をロードする
-            myVar = Me.ListBox1.Items(value1)
-            If System.IO.File.Exists(myVar) = False Then
-                MsgBox("' " & myVar & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
+            imgFile = Me.ListBox1.Items(value1)
+            If System.IO.File.Exists(imgFile) = False Then
+                MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
-            myBMP = New Bitmap(myVar)
+            srcBmp = New Bitmap(imgFile)
 
             '元の画像を表示
-            Me.PB1.Image = System.Drawing.Image.FromFile(myVar)
+            Me.PB1.Image = System.Drawing.Image.FromFile(imgFile)
 
             'オリジナル画像のサイズを取得
             Dim srcW As Integer = Me.PB1.Image.Size.Width
@@ -302,7 +302,7 @@ Partial Public Class Main
                 '縮小してもアンチエイリアスしない
                 drawG.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
 
-                drawG.DrawImage(myBMP, 0, 0, m_sizeW, m_sizeH)
+                drawG.DrawImage(srcBmp, 0, 0, m_sizeW, m_sizeH)
                 drawG.Dispose()
 
                 'CheckBox-3がONの場合
@@ -314,12 +314,12 @@ Partial Public Class Main
                 '**************************************************
                 'クランプタイリングを行う
                 'set up new Bitmap
-                Dim temp As New Bitmap(myBMP.Width * 3, myBMP.Height * 3)
+                Dim temp As New Bitmap(srcBmp.Width * 3, srcBmp.Height * 3)
                 Dim tempG As Graphics = Graphics.FromImage(temp)
                 ' Mirrored tiling makes each border continue into a copy of itself, so edges blend
                 ' with matching pixels instead of transparent black.
-                Dim tempBrush As New TextureBrush(myBMP, Drawing2D.WrapMode.TileFlipXY)
-                tempG.FillRectangle(tempBrush, New Rectangle(0, 0, myBMP.Width * 3, myBMP.Height * 3))
+                Dim tempBrush As New TextureBrush(srcBmp, Drawing2D.WrapMode.TileFlipXY)
+                tempG.FillRectangle(tempBrush, New Rectangle(0, 0, srcBmp.Width * 3, srcBmp.Height * 3))
                 drawG.PixelOffsetMode = Drawing2D.PixelOffsetMode.HighQuality
 
                 '中央を元画像の３倍にして画像をセットする
@@ -341,16 +341,16 @@ Partial Public Class Main
             End If
 
             'FormKakunin
-            Dim myForm2 As New File_Kakunin
+            Dim Fkak As New File_Kakunin
 
             If Me.RBJpg.Checked = True Then
 
                 Dim pi As System.Drawing.Imaging.PropertyItem
                 If Me.CBExif.Checked = True Then   'Exifチェック
                     wExif = "  Exif継承：ON"
-                    ' Property items are read from myBMP because the newly created drawBMP carries
+                    ' Property items are read from srcBmp because the newly created drawBMP carries
                     ' none.
-                    For Each pi In myBMP.PropertyItems
+                    For Each pi In srcBmp.PropertyItems
 
                         If pi.Type = 2 Then
                             Dim c As String = System.Text.Encoding.ASCII.GetString(pi.Value).Trim(vbNullChar)
@@ -365,7 +365,7 @@ Partial Public Class Main
                 Else
                     wExif = "  Exif継承：OFF"
                 End If
-                myBMP.Dispose()
+                srcBmp.Dispose()
 
                 If Me.CB_SIZE.Checked = True Then
                     If Me.Txt_Size.Text = "0" Then
@@ -378,7 +378,7 @@ Partial Public Class Main
                     End If
 
                     ' The target is entered in KB and compared in bytes, e.g. 200 becomes 204800.
-                    ffSIZE = Me.Txt_Size.Text * 1024
+                    targetSize = Me.Txt_Size.Text * 1024
 
                     Dim tempPath As String = System.IO.Path.GetTempPath()
                     Dim tempFile As String = "RCKP_Tmp.jpg"
@@ -399,28 +399,28 @@ Partial Public Class Main
                         FileSize = CInt(myFileinfo.Length)
 
 
-                    Loop While quality <> 1 AndAlso FileSize >= ffSIZE
+                    Loop While quality <> 1 AndAlso FileSize >= targetSize
 
                     ' The preview is loaded back from the saved JPEG, so it shows the compression
                     ' at the chosen quality rather than the uncompressed drawBMP.
-                    myForm2.PictureBox1.Image = System.Drawing.Image.FromFile(tempPF)
+                    Fkak.PictureBox1.Image = System.Drawing.Image.FromFile(tempPF)
 
                     ' Assigning the Double quotient to an Integer rounds to nearest, e.g. 153900
                     ' bytes shows as 150 KB.
                     Dim sizeKB As Integer = FileSize / 1024
 
-                    Dim sFNAM As String = System.IO.Path.GetFileName(myVar)
+                    Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
 
-                    myForm2.Text = "画像確認 [ " & sFNAM & " ] "
-                    myForm2.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-                    myForm2.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+                    Fkak.Text = "画像確認 [ " & sFNAM & " ] "
+                    Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+                    Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
 
-                    myForm2.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
+                    Fkak.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
 
-                    myForm2.ShowDialog()
-                    myForm2.PictureBox1.Image.Dispose()
+                    Fkak.ShowDialog()
+                    Fkak.PictureBox1.Image.Dispose()
                     drawBMP.Dispose()
-                    myForm2.Dispose()
+                    Fkak.Dispose()
 
                 Else
                     Dim tempPath As String = System.IO.Path.GetTempPath()
@@ -435,37 +435,37 @@ Partial Public Class Main
 
                     quality = myVal
 
-                    myForm2.PictureBox1.Image = System.Drawing.Image.FromFile(tempPF)
+                    Fkak.PictureBox1.Image = System.Drawing.Image.FromFile(tempPF)
 
                     Dim sizeKB As Integer = FileSize / 1024
 
-                    Dim sFNAM As String = System.IO.Path.GetFileName(myVar)
+                    Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
 
-                    myForm2.Text = "画像確認 [ " & sFNAM & " ] "
-                    myForm2.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-                    myForm2.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+                    Fkak.Text = "画像確認 [ " & sFNAM & " ] "
+                    Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+                    Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
 
-                    myForm2.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
+                    Fkak.Label3.Text = "ファイルサイズ：" & Str(sizeKB) & "KB" & "  保存品質：" & Str(quality) & wExif
 
-                    myForm2.ShowDialog()
-                    myForm2.PictureBox1.Image.Dispose()
+                    Fkak.ShowDialog()
+                    Fkak.PictureBox1.Image.Dispose()
                     drawBMP.Dispose()
-                    myForm2.Dispose()
+                    Fkak.Dispose()
                 End If
 
             Else
                 'PictureBox1に表示する
-                myForm2.PictureBox1.Image = drawBMP
-                Dim sFNAM As String = System.IO.Path.GetFileName(myVar)
+                Fkak.PictureBox1.Image = drawBMP
+                Dim sFNAM As String = System.IO.Path.GetFileName(imgFile)
 
-                myForm2.Text = "画像確認 [ " & sFNAM & " ] "
-                myForm2.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
-                myForm2.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
+                Fkak.Text = "画像確認 [ " & sFNAM & " ] "
+                Fkak.Label1.Text = "［" & Str(m_sizeW) & "×" & Str(m_sizeH) & "］で表示しています。"
+                Fkak.Label2.Text = "オリジナル画像サイズ：" & Str(srcW) & "×" & Str(srcH)
 
-                myForm2.ShowDialog()
+                Fkak.ShowDialog()
                 drawBMP.Dispose()
-                myBMP.Dispose()
-                myForm2.Dispose()
+                srcBmp.Dispose()
+                Fkak.Dispose()
 
             End If
 
@@ -507,17 +507,17 @@ Partial Public Class Main
             For i = 0 To .Items.Count - 1
                 If i > .Items.Count - 1 Then Exit For
 
-                Dim tempFilePath As String = CStr(.Items(i))
+                Dim filePath As String = CStr(.Items(i))
                 ' ファイルの拡張子を調べる
 
                 Dim dot As String
 
-                dot = UCase(System.IO.Path.GetExtension(tempFilePath))
+                dot = UCase(System.IO.Path.GetExtension(filePath))
 
                 ' ファイルの拡張子が画像以外なら削除する
                 If dot <> ".JPG" And dot <> ".JPEG" And dot <> ".BMP" And dot <> ".PNG" And dot <> ".GIF" And dot <> ".TIF" And dot <> ".TIFF" Then
-                    Me.ListBox2.Items.Remove(tempFilePath)
-                    Me.ListBox1.Items.Remove(tempFilePath)
+                    Me.ListBox2.Items.Remove(filePath)
+                    Me.ListBox1.Items.Remove(filePath)
                     i = i - 1
                 End If
 
@@ -554,17 +554,17 @@ Partial Public Class Main
             For i = 0 To .Items.Count - 1
                 If i > .Items.Count - 1 Then Exit For
 
-                Dim tempFilePath As String = CStr(.Items(i))
+                Dim filePath As String = CStr(.Items(i))
                 ' ファイルの拡張子を調べる
 
                 Dim dot As String
 
-                dot = UCase(System.IO.Path.GetExtension(tempFilePath))
+                dot = UCase(System.IO.Path.GetExtension(filePath))
 
                 ' ファイルの拡張子が画像以外なら削除する
                 If dot <> ".JPG" And dot <> ".JPEG" And dot <> ".BMP" And dot <> ".PNG" And dot <> ".GIF" And dot <> ".TIF" And dot <> ".TIFF" Then
-                    Me.ListBox2.Items.Remove(tempFilePath)
-                    Me.ListBox1.Items.Remove(tempFilePath)
+                    Me.ListBox2.Items.Remove(filePath)
+                    Me.ListBox1.Items.Remove(filePath)
                     i = i - 1
                 End If
 
