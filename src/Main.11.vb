@@ -196,9 +196,9 @@ Partial Public Class Main
 
         PB1.Image = Image.FromFile(f)
         Dim srcW As Integer
-        srcW = CInt(PB1.Image.Size.Width)
+        srcW = PB1.Image.Size.Width
         Dim srcH As Integer
-        srcH = CInt(PB1.Image.Size.Height)
+        srcH = PB1.Image.Size.Height
         PB1.Image.Dispose()
 
         Dim aspect As Double
@@ -317,72 +317,60 @@ Partial Public Class Main
                 m_sizeW = m_sizeH / aspect
             End If
             If RBFree3.Checked = True Then
-                Dim f3 As Double
-                f3 = aspect
                 ' A ratio above 1 means the source is portrait, so the entered long-side value
                 ' becomes the height. With 3000×4000 and 1000 entered, the result is 750×1000. A
                 ' square source takes the width branch.
-                If f3 > 1 Then
+                If aspect > 1 Then
                     m_sizeH = TxtFree3.Text
                     m_sizeW = m_sizeH / aspect
-                ElseIf f3 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeW = TxtFree3.Text
                     m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree3B.Checked = True Then
-                Dim f3 As Double
-                f3 = aspect
-                If f3 > 1 Then
+                If aspect > 1 Then
                     m_sizeH = TxtFree3B.Text
                     m_sizeW = m_sizeH / aspect
-                ElseIf f3 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeW = TxtFree3B.Text
                     m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree3C.Checked = True Then
-                Dim f3 As Double
-                f3 = aspect
-                If f3 > 1 Then
+                If aspect > 1 Then
                     m_sizeH = TxtFree3C.Text
                     m_sizeW = m_sizeH / aspect
-                ElseIf f3 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeW = TxtFree3C.Text
                     m_sizeH = m_sizeW * aspect
                 End If
             End If
             If RBFree4.Checked = True Then
-                Dim f4 As Double
-                f4 = aspect
                 ' Mirror of the long-side rule: for a portrait source the entered short-side value
                 ' becomes the width. With 3000×4000 and 750 entered, the result is 750×1000.
-                If f4 > 1 Then
+                If aspect > 1 Then
                     m_sizeW = TxtFree4.Text
                     m_sizeH = m_sizeW * aspect
-                ElseIf f4 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeH = TxtFree4.Text
                     m_sizeW = m_sizeH / aspect
                 End If
             End If
             If RBFree4B.Checked = True Then
-                Dim f4 As Double
-                f4 = aspect
-                If f4 > 1 Then
+                If aspect > 1 Then
                     m_sizeW = TxtFree4B.Text
                     m_sizeH = m_sizeW * aspect
-                ElseIf f4 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeH = TxtFree4B.Text
                     m_sizeW = m_sizeH / aspect
                 End If
             End If
             If RBFree4C.Checked = True Then
-                Dim f4 As Double
-                f4 = aspect
-                If f4 > 1 Then
+                If aspect > 1 Then
                     m_sizeW = TxtFree4C.Text
                     m_sizeH = m_sizeW * aspect
-                ElseIf f4 <= 1 Then
+                ElseIf aspect <= 1 Then
                     m_sizeH = TxtFree4C.Text
                     m_sizeW = m_sizeH / aspect
                 End If
@@ -462,14 +450,7 @@ AA:
                 'EXIFを継承する場合
                 Dim pi As PropertyItem
                 For Each pi In srcBmp.PropertyItems
-                    If pi.Type = 2 Then
-                        Dim enc As Encoding = Encoding.ASCII
-                        Dim s As String = enc.GetString(pi.Value)
-                        s = s.Trim(ControlChars.NullChar)
-                        resizeImage.SetPropertyItem(pi)
-                    Else
-                        resizeImage.SetPropertyItem(pi)
-                    End If
+                    resizeImage.SetPropertyItem(pi)
                 Next
 
             Else
@@ -589,10 +570,8 @@ Sakuin:
             Dim file_temp_path2 As String
             file_temp_path2 = tempPath2 & "\" & file_temp2
 
-            Dim jipinb As Integer
             ' The quality comes from the CBcl text and is used for both encoders.
-            jipinb = CBcl.Text
-            quality = jipinb
+            quality = CBcl.Text
 
             '-------------------------------------------------
             '　メモリに占める割合

@@ -189,7 +189,7 @@ Partial Public Class Main
             Me.PB1.Image.Dispose()
             ' Height divided by width gives the ratio used to derive the missing side. For
             ' example, 4000 × 3000 gives 0.75, so a width of 800 yields a height of 600.
-            Dim Bex As Double = CDbl(Tk) / CDbl(Hr)
+            Dim Bex As Double = Tk / Hr
             If TabC.SelectedIndex = 0 Then
                 If RBMoto.Checked = True Then
                     m_sizeW = Hr
@@ -417,14 +417,7 @@ Partial Public Class Main
                     ' Every property item is copied onto Bm2, whatever its type. This happens
                     ' before any save below so the metadata can reach the written JPEG.
                     For Each pi As PropertyItem In Bmp.PropertyItems
-                        If pi.Type = 2 Then
-                            Dim s As String = System.Text.Encoding.ASCII.GetString(pi.Value)
-                            Dim _s As String = s.Trim(vbNullChar)
-
-                            Bm2.SetPropertyItem(pi)
-                        Else
-                            Bm2.SetPropertyItem(pi)
-                        End If
+                        Bm2.SetPropertyItem(pi)
                     Next
                 Else
                     saveExif = "  Exif継承：OFF"
@@ -462,7 +455,7 @@ Partial Public Class Main
                     ' quality 1 even if the file is still too large.
                     Do
                         i = i - 1
-                        SaveJPGWithCompressionSetting(Bm2, filePath, Val(i))
+                        SaveJPGWithCompressionSetting(Bm2, filePath, i)
                         Dim fi As New System.IO.FileInfo(filePath)
                         fileLen = fi.Length
                         ' Quality 1 is the floor, so the loop ends even when no quality reaches
@@ -502,11 +495,9 @@ Partial Public Class Main
                 Dim filePath2 As String = tmp2 & "\" & fileName2
 
                 Dim sval As Integer
-                Dim Qsval As Integer
                 ' The quality text is converted to an Integer and used both as the JPEG quality
                 ' and as the value shown in the dialog.
                 sval = CBcl.Text
-                Qsval = sval
 
                 Dim sa As Integer '水平
                 Dim sb As Integer '垂直
@@ -536,7 +527,7 @@ Partial Public Class Main
         .CbVSamp = sd,
         .CrHSamp = se,
         .CrVSamp = sf,
-        .Quality = Qsval,
+        .Quality = sval,
         .SmoothingFactor = 0,
         .SimpleProgressive = False
     }
@@ -544,10 +535,10 @@ Partial Public Class Main
                 ' The custom sampling factors and the quality from CBcl only take effect through
                 ' the LibJpeg path. Otherwise only the quality is passed on.
                 If CBCS.Checked Then
-                    Dim jh As BitMiracle.LibJpeg.JpegHelper = New Global.BitMiracle.LibJpeg.JpegHelper()
+                    Dim jh As New JpegHelper()
                     jh.save(Bm2, filePath2, _sampleParam)
                 Else
-                    SaveJPGWithCompressionSetting(Bm2, filePath2, Val(sval))
+                    SaveJPGWithCompressionSetting(Bm2, filePath2, sval)
                 End If
 
                 Dim fi1 As New System.IO.FileInfo(filePath2)
@@ -607,7 +598,7 @@ Partial Public Class Main
             ' The size is read before disposing, and disposing releases the image PB1 loaded from
             ' the file.
             Me.PB1.Image.Dispose()
-            Dim Bex As Double = CDbl(Tk) / CDbl(Hr)
+            Dim Bex As Double = Tk / Hr
             ' This preview always uses a fixed height of 180, with the width following the aspect
             ' ratio. For example, a 4000 × 3000 image gives 240 × 180.
             m_sizeH = 180

@@ -18,7 +18,7 @@ Partial Public Class Main
     Dim j As Integer
     Dim encoders As ImageCodecInfo()
     encoders = ImageCodecInfo.GetImageEncoders()
-    For j = 0 To encoders.Length - 1 Step 1
+    For j = 0 To encoders.Length - 1
       ' Option Compare Text makes this match case-insensitive.
       If encoders(j).MimeType = mimeType Then
         Return encoders(j)

@@ -191,8 +191,7 @@ Partial Public Class Main
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
             imgFile = CStr(ListBox1.Items(value1))
-            Dim chkfile As Boolean = System.IO.File.Exists(imgFile)
-            If Not (chkfile) Then
+            If Not System.IO.File.Exists(imgFile) Then
                 MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
                 ' Tells the caller that this preview was abandoned.
                 canceled = True
@@ -476,13 +475,7 @@ Partial Public Class Main
                     ' encoder can write it into the JPEG.
                     For Each propItem In srcBmp.PropertyItems
 
-                        If propItem.Type = 2 Then
-                            Dim s As String = System.Text.Encoding.ASCII.GetString(propItem.Value)
-                            Dim tt As String = s.Trim(New Char() {Chr(0)})
-                            newImage.SetPropertyItem(propItem)
-                        Else
-                            newImage.SetPropertyItem(propItem)
-                        End If
+                        newImage.SetPropertyItem(propItem)
                     Next
                 Else
                     exifLabel = "  Exif継承：OFF"
@@ -521,7 +514,7 @@ Start:
                     ' Quality drops by 1 for each encode, so reaching the target can take up to
                     ' 100 encodes of the full image.
                     quality -= 1
-                    SaveJPGWithCompressionSetting(newImage, fp, Val(quality))
+                    SaveJPGWithCompressionSetting(newImage, fp, quality)
                     Dim fi As New System.IO.FileInfo(fp)
                     j = fi.Length
 
@@ -562,7 +555,6 @@ checkend:
 
                     ' The quality is taken from the combo box text by implicit conversion.
                     Dim resz As Integer = CBcl.Text
-                    Dim rez As Integer = resz
                     Dim param
                     Dim Y_Hszs As Integer
                     Dim Y_Vszs As Integer
@@ -599,12 +591,12 @@ checkend:
 
                     ' Quality is the combo box value; a smoothing factor of 0 applies no
                     ' smoothing, and SimpleProgressive False keeps a single-scan file.
-                    param = New CompressionParameters With {.Subsampling = Subsampling.Default, .YHSamp = Y_Hszs, .YVSamp = Y_Vszs, .CbHSamp = Cb_Hszs, .CbVSamp = Cb_Vszs, .CrHSamp = Cr_Hszs, .CrVSamp = Cr_Vszs, .Quality = rez, .SmoothingFactor = 0, .SimpleProgressive = False}
+                    param = New CompressionParameters With {.Subsampling = Subsampling.Default, .YHSamp = Y_Hszs, .YVSamp = Y_Vszs, .CbHSamp = Cb_Hszs, .CbVSamp = Cb_Vszs, .CrHSamp = Cr_Hszs, .CrVSamp = Cr_Vszs, .Quality = resz, .SmoothingFactor = 0, .SimpleProgressive = False}
                     If CBCS.Checked = True Then
                         Dim jp As New JpegHelper
                         jp.save(newImage, fp, param)
                     Else
-                        SaveJPGWithCompressionSetting(newImage, fp, Val(resz))
+                        SaveJPGWithCompressionSetting(newImage, fp, resz)
                     End If
 
 

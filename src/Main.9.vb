@@ -325,7 +325,7 @@ Partial Public Class Main
                 '中央を元画像の３倍にして画像をセットする
                 '最初に左端上にずらして描画し、
                 '回転して４隅に元画像が来るようにする
-                drawG.DrawImage(temp, CInt(m_sizeW * -1), CInt(m_sizeH * -1), CInt(m_sizeW * 3), CInt(m_sizeH * 3))
+                drawG.DrawImage(temp, m_sizeW * -1, m_sizeH * -1, m_sizeW * 3, m_sizeH * 3)
                 tempG.Dispose()
                 tempBrush.Dispose()
                 temp.Dispose()
@@ -352,14 +352,7 @@ Partial Public Class Main
                     ' none.
                     For Each pi In srcBmp.PropertyItems
 
-                        If pi.Type = 2 Then
-                            Dim c As String = System.Text.Encoding.ASCII.GetString(pi.Value).Trim(vbNullChar)
-
-                            drawBMP.SetPropertyItem(pi)
-
-                        Else
-                            drawBMP.SetPropertyItem(pi)
-                        End If
+                        drawBMP.SetPropertyItem(pi)
                     Next
 
                 Else
@@ -394,7 +387,7 @@ Partial Public Class Main
                     ' anyway.
                     Do
                         quality -= 1
-                        SaveJPGWithCompressionSetting(drawBMP, tempPF, CLng(Val(quality)))
+                        SaveJPGWithCompressionSetting(drawBMP, tempPF, quality)
                         Dim myFileinfo As New System.IO.FileInfo(tempPF)
                         FileSize = CInt(myFileinfo.Length)
 
@@ -426,14 +419,12 @@ Partial Public Class Main
                     Dim tempPath As String = System.IO.Path.GetTempPath()
                     Dim tempFile As String = "RCKP_Tmp.jpg"
                     Dim tempPF As String = tempPath & "\" & tempFile
-                    Dim myVal As Integer = CInt(CBcl.Text)
+                    quality = CInt(CBcl.Text)
 
-                    SaveJPGWithCompressionSetting(drawBMP, tempPF, CLng(Val(myVal)))
+                    SaveJPGWithCompressionSetting(drawBMP, tempPF, quality)
 
                     Dim myFileinfo As New System.IO.FileInfo(tempPF)
                     FileSize = CInt(myFileinfo.Length)
-
-                    quality = myVal
 
                     Fkak.PictureBox1.Image = System.Drawing.Image.FromFile(tempPF)
 
