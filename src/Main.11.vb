@@ -31,40 +31,40 @@ Partial Public Class Main
 
         If RBF.Checked = True Then
             If Not IsNumeric(Txt_W.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             ' The text is converted to a number for this comparison, so the number check above must
             ' stay first. Converting empty or other text that is no number throws.
             If Txt_W.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             If Not IsNumeric(Txt_H.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             If Txt_H.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFB.Checked = True Then
             If Not IsNumeric(Txt_WB.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             If Txt_WB.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             If Not IsNumeric(Txt_HB.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
             If Txt_HB.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
@@ -73,93 +73,93 @@ Partial Public Class Main
             ' Text that is no number, or one that rounds below 1 (such as "00" or "0.4"), would fail
             ' to convert or give a side of 0 below.
             If Not IsNumeric(TxtFree.Text) OrElse CInt(TxtFree.Text) < 1 Then
-                MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2.Checked = True Then
             If Not IsNumeric(TxtFree2.Text) OrElse CInt(TxtFree2.Text) < 1 Then
-                MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3.Checked = True Then
             If Not IsNumeric(TxtFree3.Text) OrElse CInt(TxtFree3.Text) < 1 Then
-                MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4.Checked = True Then
             If Not IsNumeric(TxtFree4.Text) OrElse CInt(TxtFree4.Text) < 1 Then
-                MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPer.Checked = True Then
             If Not IsNumeric(TxtPer.Text) OrElse CInt(TxtPer.Text) < 1 Then
-                MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeB.Checked = True Then
             If Not IsNumeric(TxtFreeB.Text) OrElse CInt(TxtFreeB.Text) < 1 Then
-                MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2B.Checked = True Then
             If Not IsNumeric(TxtFree2B.Text) OrElse CInt(TxtFree2B.Text) < 1 Then
-                MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3B.Checked = True Then
             If Not IsNumeric(TxtFree3B.Text) OrElse CInt(TxtFree3B.Text) < 1 Then
-                MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4B.Checked = True Then
             If Not IsNumeric(TxtFree4B.Text) OrElse CInt(TxtFree4B.Text) < 1 Then
-                MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPerB.Checked = True Then
             If Not IsNumeric(TxtPerB.Text) OrElse CInt(TxtPerB.Text) < 1 Then
-                MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
 
         If RBFreeC.Checked = True Then
             If Not IsNumeric(TxtFreeC.Text) OrElse CInt(TxtFreeC.Text) < 1 Then
-                MsgBox("横サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("横サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree2C.Checked = True Then
             If Not IsNumeric(TxtFree2C.Text) OrElse CInt(TxtFree2C.Text) < 1 Then
-                MsgBox("縦サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("縦サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree3C.Checked = True Then
             If Not IsNumeric(TxtFree3C.Text) OrElse CInt(TxtFree3C.Text) < 1 Then
-                MsgBox("長辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("長辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBFree4C.Checked = True Then
             If Not IsNumeric(TxtFree4C.Text) OrElse CInt(TxtFree4C.Text) < 1 Then
-                MsgBox("短辺サイズ優先に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("短辺サイズ優先に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
         If RBPerC.Checked = True Then
             If Not IsNumeric(TxtPerC.Text) OrElse CInt(TxtPerC.Text) < 1 Then
-                MsgBox("パーセント指定に「0」は指定できません。", 48, "リサイズ超簡単！Pro")
+                MsgBox("パーセント指定に「0」は指定できません。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                 Exit Sub
             End If
         End If
@@ -173,7 +173,7 @@ Partial Public Class Main
         End If
 
         If value1 = -1 Then
-            MsgBox("対象ファイルを選択してください。", 64, "リサイズ超簡単！Pro")
+            MsgBox("対象ファイルを選択してください。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
             Exit Sub
         End If
 
@@ -183,7 +183,7 @@ Partial Public Class Main
         'ファイルが存在していることを確認する
         Dim f As String = ListBox1.Items(value1)
         If File.Exists(f) = False Then
-            MsgBox("' " & f & "' は存在しません。", 64, "リサイズ超簡単！Pro")
+            MsgBox("' " & f & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
             ' Only a missing file sets canceled; the other early exits leave it untouched.
             canceled = True
             Exit Sub
@@ -476,12 +476,12 @@ AA:
 
                 ' The target size is checked only after the resize work is done.
                 If Txt_Size.Text = "0" Then
-                    MsgBox("有効なファイルサイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                    MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                     Exit Sub
                 End If
 
                 If Not IsNumeric(Txt_Size.Text) Then
-                    MsgBox("有効なファイルサイズを入力してください。", 48, "リサイズ超簡単！Pro")
+                    MsgBox("有効なファイルサイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
                     Exit Sub
                 End If
 
