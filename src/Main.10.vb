@@ -120,7 +120,7 @@ Partial Public Class Main
             reg5 = 8
         End If
 
-        '32ビット
+        '3:2のサイズ
         If RBXGA32.Checked Then
             reg5 = 21
         End If

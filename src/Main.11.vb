@@ -167,12 +167,12 @@ Partial Public Class Main
         ' When Cpass is off the index comes from ListBox2, but the path is always read from
         ' ListBox1 with that index, so both lists must keep the same order.
         If Cpass.Checked = True Then
-            value1 = ListBox1.SelectedIndex
+            listIndex = ListBox1.SelectedIndex
         Else
-            value1 = ListBox2.SelectedIndex
+            listIndex = ListBox2.SelectedIndex
         End If
 
-        If value1 = -1 Then
+        If listIndex = -1 Then
             MsgBox("対象ファイルを選択してください。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
             Exit Sub
         End If
@@ -181,7 +181,7 @@ Partial Public Class Main
 
 
         'ファイルが存在していることを確認する
-        Dim f As String = ListBox1.Items(value1)
+        Dim f As String = ListBox1.Items(listIndex)
         If File.Exists(f) = False Then
             MsgBox("' " & f & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
             ' Only a missing file sets canceled; the other early exits leave it untouched.
@@ -397,7 +397,7 @@ Partial Public Class Main
 
         If CBBEST.Checked = False Then
 
-            'HighQualityBicubicを指定
+            '補間方法を指定する
             g.InterpolationMode = m_Hokan
             g.PixelOffsetMode = PixelOffsetMode.HighQuality
 

@@ -147,15 +147,15 @@ Partial Public Class Main
     Private Sub 画像確認ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Cpass.Checked = True Then
             ' An index from either list works here because both lists share indexes.
-            value1 = ListBox1.SelectedIndex '選択したIndex番号を保存
+            listIndex = ListBox1.SelectedIndex '選択したIndex番号を保存
         Else
-            value1 = ListBox2.SelectedIndex '選択したIndex番号を保存
+            listIndex = ListBox2.SelectedIndex '選択したIndex番号を保存
         End If
 
-        If value1 <> -1 Then '選択した行が−１でない場合
+        If listIndex <> -1 Then '選択した行が−１でない場合
             Cursor.Current = Cursors.WaitCursor '時計マウスカーソルにする。
             ' The path is always read from ListBox1, since only it holds full paths.
-            Dim filename As String = ListBox1.Items.Item(value1) 'ListBox1から選択行のファイル名を取り出し
+            Dim filename As String = ListBox1.Items.Item(listIndex) 'ListBox1から選択行のファイル名を取り出し
 
             Dim bmp As New Bitmap(filename)
 

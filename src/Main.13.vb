@@ -163,15 +163,15 @@ Partial Public Class Main
         End If
 
         If Cpass.Checked = True Then
-            value1 = ListBox1.SelectedIndex
+            listIndex = ListBox1.SelectedIndex
         Else
-            value1 = ListBox2.SelectedIndex
+            listIndex = ListBox2.SelectedIndex
         End If
 
         ' A SelectedIndex of -1 means nothing is selected in the chosen list.
-        If value1 <> -1 Then
+        If listIndex <> -1 Then
             Cursor.Current = Cursors.WaitCursor
-            Dim imgFile As String = ListBox1.Items.Item(value1)
+            Dim imgFile As String = ListBox1.Items.Item(listIndex)
 
             ' The file may have been moved or deleted since it was listed. Checking here shows a
             ' message instead of letting the Bitmap constructor fail.
@@ -581,14 +581,14 @@ Partial Public Class Main
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         If Cpass.Checked = True Then
-            value1 = ListBox1.SelectedIndex
+            listIndex = ListBox1.SelectedIndex
         Else
-            value1 = ListBox2.SelectedIndex
+            listIndex = ListBox2.SelectedIndex
         End If
 
-        If value1 <> -1 Then
+        If listIndex <> -1 Then
             Cursor.Current = Cursors.WaitCursor
-            Dim imgFile As String = ListBox1.Items.Item(value1)
+            Dim imgFile As String = ListBox1.Items.Item(listIndex)
             Dim Bmp As New Bitmap(imgFile) 'ビットマップデータ作成
 
             Me.PB1.Image = Image.FromFile(imgFile)

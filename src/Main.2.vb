@@ -134,7 +134,7 @@ Partial Public Class Main
                 log &= Path.GetFileName(imgFile) & vbTab & saveName & vbTab & m_sizeW & "×" & m_sizeH & vbTab & "保存品質：" & quality & vbTab & (New FileInfo(savePath).Length \ 1024) & "KB" & vbCrLf
             End If
             If Opt(CB_html) Then
-                Dim link As String = mm & Path.GetFileName(imgFile)
+                Dim link As String = parentLink & Path.GetFileName(imgFile)
                 If Not RBMotoR.Checked Then
                     Directory.CreateDirectory(Path.Combine(Dirr, "source"))
                     File.Copy(imgFile, Path.Combine(Dirr, "source", Path.GetFileName(imgFile)), True)

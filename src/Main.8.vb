@@ -180,17 +180,17 @@ Partial Public Class Main
         ' The index is always looked up in ListBox1, even when it comes from ListBox2, so both
         ' lists must keep their entries in the same order.
         If Cpass.Checked = True Then
-            value1 = ListBox1.SelectedIndex
+            listIndex = ListBox1.SelectedIndex
         Else
-            value1 = ListBox2.SelectedIndex
+            listIndex = ListBox2.SelectedIndex
         End If
 
         Dim imgFile As String
         Dim srcBmp As Bitmap
-        If value1 <> -1 Then
+        If listIndex <> -1 Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
-            imgFile = CStr(ListBox1.Items(value1))
+            imgFile = CStr(ListBox1.Items(listIndex))
             If Not System.IO.File.Exists(imgFile) Then
                 MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
                 ' Tells the caller that this preview was abandoned.

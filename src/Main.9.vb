@@ -49,12 +49,12 @@ Partial Public Class Main
         ' The index may come from either list, but the file is always read from ListBox1. This
         ' works because both lists receive and lose the same items in the same order.
         If Me.Cpass.Checked = True Then
-            value1 = Me.ListBox1.SelectedIndex
+            listIndex = Me.ListBox1.SelectedIndex
         Else
-            value1 = Me.ListBox2.SelectedIndex
+            listIndex = Me.ListBox2.SelectedIndex
         End If
 
-        If value1 <> -1 Then
+        If listIndex <> -1 Then
 
             'カーソルを砂時計にする
             Cursor.Current = Cursors.WaitCursor
@@ -64,7 +64,7 @@ Partial Public Class Main
             Dim srcBmp As Bitmap
 
             '選択している画像をロードする
-            imgFile = Me.ListBox1.Items(value1)
+            imgFile = Me.ListBox1.Items(listIndex)
             If System.IO.File.Exists(imgFile) = False Then
                 MsgBox("' " & imgFile & "' は存在しません。", MsgBoxStyle.Information, "リサイズ超簡単！Pro")
                 Exit Sub
@@ -295,7 +295,7 @@ Partial Public Class Main
             Dim drawG As Graphics = Graphics.FromImage(drawBMP)
 
 
-            'CheckBox-3がOFFの場合
+            'CBBESTがOFFの場合
             If Me.CBBEST.Checked = False Then
                 drawG.InterpolationMode = m_Hokan
 
@@ -305,7 +305,7 @@ Partial Public Class Main
                 drawG.DrawImage(srcBmp, 0, 0, m_sizeW, m_sizeH)
                 drawG.Dispose()
 
-                'CheckBox-3がONの場合
+                'CBBESTがONの場合
             Else
 
                 drawG.InterpolationMode = m_Hokan

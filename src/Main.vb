@@ -3,39 +3,20 @@ Partial Public Class Main
 
 #Region "Form宣言と関数"
 
-    ''' <summary>
-    ''' Class-level Dim fields are Private to Main. These two Integers start at 0 until assigned, so
-    ''' code reading them must not assume a size has already been chosen.
-    ''' </summary>
     Dim m_sizeW As Integer
     Dim m_sizeH As Integer
 
-    ''' <summary>
-    ''' Both start at 0 (InterpolationMode.Default) until assigned.
-    ''' </summary>
     Dim m_Hokan As Drawing2D.InterpolationMode
     Dim m_Gashitu As Integer
 
-    ''' <summary>
-    ''' Both start as Nothing until assigned. Concatenating Nothing with &amp; treats it as no text,
-    ''' but calling a method on it throws.
-    ''' </summary>
     Dim m_Fuka As String
     Dim m_Fuka2 As String
 
-    ''' <summary>
-    ''' These String fields start as Nothing and persist across calls. A value left from one use is
-    ''' still present at the next unless it is overwritten.
-    ''' </summary>
     Dim FNE As String
     Dim Dirr As String
     Dim htmlfile As String
     Dim moji As String
 
-    ''' <summary>
-    ''' These arrays stay Nothing until assigned. Reading Length, indexing, or looping with For Each
-    ''' before then throws NullReferenceException, so code must assign them before reading them.
-    ''' </summary>
     Dim files() As String
     Dim files1() As String
     Dim files2() As String
@@ -49,16 +30,13 @@ Partial Public Class Main
 
     Dim reg1 As String
 
-    Dim value1 As Integer
+    Dim listIndex As Integer
     Dim m_DD As String
     Dim m_Dir As String
     Dim m_MotoDir As String
 #End Region
 
 #Region "Form デザイナーサポートのための変数"
-    ''' <summary>
-    ''' Private String fields that start as Nothing and hold their value for the life of the form.
-    ''' </summary>
     Dim reg2 As String
     Dim reg3 As String
     Dim reg4 As String
@@ -117,10 +95,6 @@ Partial Public Class Main
     Dim reg57 As String
     Dim reg58 As String
 
-    ''' <summary>
-    ''' Private String fields that start as Nothing. The declarations are interleaved with control
-    ''' fields below; order here has no effect on behavior.
-    ''' </summary>
     Dim r1 As String
     Dim r2 As String
     Dim r3 As String
@@ -136,11 +110,6 @@ Partial Public Class Main
     Dim r13 As String
     Dim r14 As String
     Dim r15 As String
-    ''' <summary>
-    ''' Friend WithEvents lets Handles clauses bind to whatever control is stored in the field.
-    ''' Assigning a different control moves those handlers to the new object and detaches them from
-    ''' the old one. The controls below follow the same rule.
-    ''' </summary>
     Friend WithEvents Kakunin As System.Windows.Forms.Button
     Friend WithEvents FolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
