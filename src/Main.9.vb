@@ -22,28 +22,6 @@ Partial Public Class Main
         Dim targetSize As Integer
         Dim quality As Integer
 
-        If Me.RBF.Checked = True Then
-            ' The number check has to come before the comparison with 0, because that comparison
-            ' converts the text to a number and throws on an empty string or any other text that
-            ' is no number.
-            If Not IsNumeric(Me.Txt_W.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-                Exit Sub
-            End If
-            If Me.Txt_W.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-                Exit Sub
-            End If
-            If Not IsNumeric(Me.Txt_H.Text) Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-                Exit Sub
-            End If
-            If Me.Txt_H.Text = 0 Then
-                MsgBox("リサイズ後の横サイズと縦サイズを入力してください。", MsgBoxStyle.Exclamation, "リサイズ超簡単！Pro")
-                Exit Sub
-            End If
-
-        End If
         If Not SizeKakunin() Then Exit Sub
 
         ' The index may come from either list, but the file is always read from ListBox1. This
