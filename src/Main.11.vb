@@ -3,7 +3,6 @@ Option Compare Text
 Imports System.IO
 Imports System.Drawing.Printing
 Imports System.Drawing.Imaging
-Imports System.Text
 Imports System.Drawing.Drawing2D
 
 Partial Public Class Main
